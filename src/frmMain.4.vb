@@ -125,19 +125,19 @@ Partial Friend Class frmMain
         ' Timer counts seconds since midnight, so when it wraps, g is moved back a day to keep the
         ' elapsed time positive. For example, g = 86399.5 and Timer = 0.3 give g = -0.5 and 0.8 s
         ' elapsed.
-        If g > Timer Then g -= 86400
+        If g > DateAndTime.Timer Then g -= 86400
 
         ' The poll interval follows the time between reads: a quarter of it, or 250 ms once that
         ' time exceeds one second. For example, 600 ms between reads gives a 150 ms interval.
-        If Int((Timer - g) * 1000) > 1000 Then
+        If Int((DateAndTime.Timer - g) * 1000) > 1000 Then
             tmrUpdate.Interval = 250
         Else
-            tmrUpdate.Interval = Int((Timer - g) * 1000) \ 4
+            tmrUpdate.Interval = Int((DateAndTime.Timer - g) * 1000) \ 4
         End If
 
         ' g has to be stored after the interval is computed, because the computation uses the
         ' previous read time.
-        g = Timer
+        g = DateAndTime.Timer
 
         AvgData(0, Sample) = Math.Round(CommData.TimeStamp, 3)
         ChData(0, Sample) = AvgData(0, Sample)
@@ -242,6 +242,54 @@ Partial Friend Class frmMain
         Return txt
     End Function
 
+    ''' <summary>
+    ''' Shows the reading ReadSQM has just stored: boxes 1 and 2 the averages, 3 to 8 the six
+    ''' sensors as Display chooses, 9 the active film's final thickness, 10 the elapsed time and 11
+    ''' the time left to final thickness at the average rate; in the Sensor Data table row 0 the
+    ''' averages and rows 1 to 6 each sensor.
+    ''' </summary>
+    Public Sub UpdateDisplays()
+        Dim chan As Integer
+        Dim dAvgKA As Double
+
+        TxtData(1).Text = CommData.AvgRate.ToString("F2")
+        TxtData(2).Text = ThkString(CommData.AvgThick)
+        For chan = 0 To 5
+            Select Case Display
+                Case RATE_DISPLAY
+                    TxtData(chan + 3).Text = CommData.ChRate(chan).ToString("F2")
+                Case THICK_DISPLAY
+                    TxtData(chan + 3).Text = ThkString(CommData.ChThick(chan))
+                Case FREQ_DISPLAY
+                    TxtData(chan + 3).Text = CommData.ChFreq(chan).ToString("F1")
+            End Select
+            activityRows(chan + 1, ACTIVITY_TABLE_FREQ).Text = CommData.ChFreq(chan).ToString("F1")
+            activityRows(chan + 1, ACTIVITY_TABLE_RATE).Text = CommData.ChRate(chan).ToString("F2")
+            activityRows(chan + 1, ACTIVITY_TABLE_THICK).Text = ThkString(CommData.ChThick(chan))
+        Next
+        activityRows(0, ACTIVITY_TABLE_RATE).Text = TxtData(1).Text
+        activityRows(0, ACTIVITY_TABLE_THICK).Text = TxtData(2).Text
+
+        TxtData(9).Text = ThkString(CommFilm(ActiveFilm).Thick)
+        TxtData(10).Text = toShortDateString(CLng(CommData.TimeStamp * 1000))
+
+        ' The final thickness is in kA; the average is brought back to kA from the unit that
+        ' Read160Data scaled it to.
+        Select Case CommSys1.FreqDisp2
+            Case 1
+                dAvgKA = CommData.AvgThick / 10
+            Case 3
+                dAvgKA = CommData.AvgThick / (CommFilm(ActiveFilm).Density * 10000)
+            Case Else
+                dAvgKA = CommData.AvgThick
+        End Select
+        If CommData.AvgRate > 0 And dAvgKA < CommFilm(ActiveFilm).Thick Then
+            TxtData(11).Text = toShortDateString(CLng((CommFilm(ActiveFilm).Thick - dAvgKA) * 1000 / CommData.AvgRate * 1000))
+        Else
+            TxtData(11).Text = "--:--:--"
+        End If
+    End Sub
+
     Private Sub cboFilms_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboFilms.SelectedIndexChanged
         ' Only raises a request flag; this handler sends nothing to the instrument.
         mbRequestFilm = True
@@ -302,8 +350,8 @@ Partial Friend Class frmMain
             Me.Show()
             Application.DoEvents()
 
-            ' Mode 0 keeps the update timer off during setup. A first run leaves the program in
-            ' mode 0 after the communications dialog.
+            ' Mode 0 keeps the update timer off during setup. On a first run the communications
+            ' dialog puts the program in mode 1 once it connects.
             RunMode = 0
 
             If My.Settings.firstRun Then
@@ -603,7 +651,7 @@ Partial Friend Class frmMain
     Public Sub mnuGraphChanThk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphChanThk.Click
         If mnuGraphChanThk.Checked = False Then Graph = 4
     End Sub
-    Public Sub mnuGraphChanFreq_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphChanThk.Click, mnuGraphChanFreq.Click
+    Public Sub mnuGraphChanFreq_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphChanFreq.Click
         If mnuGraphChanFreq.Checked = False Then Graph = 5
     End Sub
 
@@ -870,12 +918,12 @@ Partial Friend Class frmMain
         Dim chan As Short
 
         ' Same midnight wrap as in ReadSQM.
-        If gfLastLog > Timer Then gfLastLog -= 86400
+        If gfLastLog > DateAndTime.Timer Then gfLastLog -= 86400
         ' gsloginterval sets the minimum number of seconds between logged rows.
-        If Timer - gfLastLog < gsloginterval Then Exit Sub
+        If DateAndTime.Timer - gfLastLog < gsloginterval Then Exit Sub
 
         ' The interval clock restarts even when the bounds check below then skips the row.
-        gfLastLog = Timer
+        gfLastLog = DateAndTime.Timer
 
         If gbDataLogBound = True Then
             ' With bounds on, rows are written only when the sample time lies within glLogStart to

@@ -54,6 +54,7 @@ Partial Friend Class frmMain
         glLogStart = My.Settings.DLogStart
         glLogEnd = My.Settings.DLogEnd
         gsloginterval = My.Settings.DLogInterval
+        gbDataLogBound = My.Settings.dataLogBound
         filmSelected = CType(My.Settings.FilmSelected, String)
 
         ' Sensor and mode values go straight from the settings with no range check. Whatever was

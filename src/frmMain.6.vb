@@ -288,7 +288,7 @@ Partial Friend Class frmMain
         End If
 
         ' Timer is seconds since midnight; this marks when logging restarted.
-        gfLastLog = Timer
+        gfLastLog = DateAndTime.Timer
 
     End Sub
 	

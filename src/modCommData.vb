@@ -32,7 +32,7 @@ Friend Module modCommData
 		End Sub
 	End Structure
 	
-	Public CommData As typDataParam
+	Public CommData As typDataParam = New typDataParam(5)
 	
 	''' <summary>
 	''' Starts False and flips on every Fake160Data pass, so the simulated offset alternates between

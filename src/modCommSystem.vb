@@ -32,7 +32,7 @@ Module modCommSystem
 	End Structure
 	
 	
-	Public CommSys1 As typSys1
+	Public CommSys1 As typSys1 = New typSys1(5)
 	Public CommSys2 As typSys2
 	
 	''' <summary>
@@ -73,7 +73,7 @@ Module modCommSystem
                         ' Fields convert to Double implicitly; a non-numeric field throws.
                         .TimeBase = szDataArray(0)
                         .SimMode = szDataArray(1)
-                        .FreqDisp = szDataArray(2)
+                        .FreqDisp2 = szDataArray(2)
                         .RateRes = szDataArray(3)
                         .RateFilt = szDataArray(4)
 
@@ -141,7 +141,7 @@ Module modCommSystem
 		' Values are joined with a trailing space and converted to text under the current culture.
 		szComm = CommSys1.TimeBase & " "
 		szComm = szComm & CommSys1.SimMode & " "
-		szComm = szComm & CommSys1.FreqDisp & " "
+		szComm = szComm & CommSys1.FreqDisp2 & " "
 		szComm = szComm & CommSys1.RateRes & " "
 		szComm = szComm & CommSys1.RateFilt & " "
         szComm = szComm & CommSys1.XTool(0) & " "
