@@ -244,7 +244,7 @@ Partial Friend Class frmMain
 
     ''' <summary>
     ''' Shows the reading ReadSQM has just stored: boxes 1 and 2 the averages, 3 to 8 the six
-    ''' sensors as Display chooses, 9 the active film's final thickness, 10 the elapsed time and 11
+    ''' sensors as Display chooses, 9 the active film's final thickness, 10 the run's elapsed time and 11
     ''' the time left to final thickness at the average rate; in the Sensor Data table row 0 the
     ''' averages and rows 1 to 6 each sensor.
     ''' </summary>
@@ -256,12 +256,13 @@ Partial Friend Class frmMain
         TxtData(2).Text = ThkString(CommData.AvgThick)
         For chan = 0 To 5
             Select Case Display
-                Case RATE_DISPLAY
-                    TxtData(chan + 3).Text = CommData.ChRate(chan).ToString("F2")
                 Case THICK_DISPLAY
                     TxtData(chan + 3).Text = ThkString(CommData.ChThick(chan))
                 Case FREQ_DISPLAY
                     TxtData(chan + 3).Text = CommData.ChFreq(chan).ToString("F1")
+                Case Else
+                    ' rates, as the boxes are labelled until a display is chosen
+                    TxtData(chan + 3).Text = CommData.ChRate(chan).ToString("F2")
             End Select
             activityRows(chan + 1, ACTIVITY_TABLE_FREQ).Text = CommData.ChFreq(chan).ToString("F1")
             activityRows(chan + 1, ACTIVITY_TABLE_RATE).Text = CommData.ChRate(chan).ToString("F2")
@@ -271,7 +272,8 @@ Partial Friend Class frmMain
         activityRows(0, ACTIVITY_TABLE_THICK).Text = TxtData(2).Text
 
         TxtData(9).Text = ThkString(CommFilm(ActiveFilm).Thick)
-        TxtData(10).Text = toShortDateString(CLng(CommData.TimeStamp * 1000))
+        ' RunStartTime is set when a run starts, so the elapsed time is shown while one goes
+        If RunMode = RUN_MODE Then TxtData(10).Text = toShortDateString(CLng(CommData.TimeStamp * 1000))
 
         ' The final thickness is in kA; the average is brought back to kA from the unit that
         ' Read160Data scaled it to.
