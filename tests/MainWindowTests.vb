@@ -92,9 +92,10 @@ Public Class MainWindowTests
     Public Sub ZeroReturnsThicknessToZero()
         Dim main As frmMain = OpenMain()
         Ui.Run(Sub() main.cmdShutter.PerformClick())
-        Ui.WaitFor(Function() CommData.ChThick(0) > 0, 10, "thickness")
+        Ui.WaitFor(Function() main.cmdShutter.Text = "Close Shutter", 10, "shutter open")
         Ui.Run(Sub() main.cmdShutter.PerformClick())
         Ui.WaitFor(Function() main.cmdShutter.Text = "Open Shutter", 10, "shutter closed")
+        Assert.True(Ui.Run(Function() CommData.ChThick(0)) > 0)
         Ui.Run(Sub() main.cmdZero.PerformClick())
         Ui.WaitFor(Function() CommData.ChThick(0) = 0 And main._TxtData_2.Text = "0.000", 10, "zero")
     End Sub
