@@ -1,0 +1,69 @@
+Imports SQM160Comm.My
+
+''' <summary>
+''' The communications, about and system dialogs, and exit with the settings kept.
+''' </summary>
+Public Class DialogTests
+
+    <Fact>
+    Public Sub CommunicationsGoOffLineOnADeadPortAndBackOnLine()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Ui.Post(Sub() main.mnuSetupComm.PerformClick())
+        Dim dlg As frmComm = Ui.OpenForm(Of frmComm)()
+        Ui.Run(Sub()
+                   Assert.True(dlg.optEthernet.Checked)
+                   Assert.Equal("127.0.0.1", dlg.txtEAddress.Text)
+                   Assert.Equal(Ui.SimPort, dlg.txtEPort.Text)
+                   dlg.txtEPort.Text = "1"
+                   dlg.cmdConnect.PerformClick()
+                   Assert.False(OnLine)
+                   Assert.StartsWith("Off Line", dlg.lblStatus.Text)
+                   Assert.True(dlg.Visible)
+                   dlg.txtEPort.Text = Ui.SimPort
+                   dlg.cmdConnect.PerformClick()
+                   Assert.True(OnLine)
+                   Assert.Equal(COMM_ENET, CShort(gnCommType))
+               End Sub)
+        Ui.WaitFor(Function() Not dlg.Visible And main.RunMode = STOP_MODE, 10, "the dialog to close")
+        Ui.WaitFor(Function() main.status.Text.StartsWith("Stopped"), 10, "readings")
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleVersionAndCopyright()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Ui.Post(Sub() main.mnuHelpAbout.PerformClick())
+        Dim dlg As frmAbout = Ui.OpenForm(Of frmAbout)()
+        Ui.Run(Sub()
+                   Assert.Equal(MyProject.Application.Info.Title, dlg.lblTitle.Text)
+                   Assert.Equal("Version " & MyProject.Application.Info.Version.ToString, dlg.lblVersion.Text)
+                   Assert.Equal(MyProject.Application.Info.Copyright, dlg.lblCopyright.Text)
+                   dlg.cmdOK.PerformClick()
+               End Sub)
+        Ui.WaitFor(Function() Not dlg.Visible, 5, "the about box to close")
+    End Sub
+
+    <Fact>
+    Public Sub ExitSavesTheSettingsAndTheNextStartRestoresThem()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Ui.Run(Sub()
+                   main.mnuSensorThick.PerformClick()
+                   main.mnuGraphAvgThk.PerformClick()
+                   gsloginterval = 7
+                   gbDataLogBound = False
+                   main.mnuFileExit.PerformClick()
+               End Sub)
+        Ui.WaitFor(Function() Not main.Visible, 10, "the main window to close")
+        Ui.Run(Sub()
+                   gsloginterval = 1
+                   gbDataLogBound = True
+               End Sub)
+        main = MainWindowTests.OpenMain()
+        Ui.Run(Sub()
+                   Assert.Equal(THICK_DISPLAY, main.Display)
+                   Assert.Equal("AvgThick", main.graphTabs.SelectedTab.Name)
+                   Assert.Equal(7.0F, gsloginterval)
+                   Assert.False(gbDataLogBound)
+                   main.mnuSensorRate.PerformClick()
+               End Sub)
+    End Sub
+End Class
