@@ -67,3 +67,35 @@ Public Class DialogTests
                End Sub)
     End Sub
 End Class
+
+Public Class SystemDialogTests
+
+    <Fact>
+    Public Sub SystemParametersAreReadFromAndSavedToTheMonitor()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Ui.Post(Sub() main.mnuSetupSystem.PerformClick())
+        Dim dlg As frmSystem = Ui.OpenForm(Of frmSystem)()
+        Ui.Run(Sub()
+                   dlg.cmdRead.PerformClick()
+                   Assert.Equal("System Parameters Read Success", dlg.status.Text)
+                   Assert.Equal(CDec(CommSys1.XTool(0)), dlg._spnXTool_1.Value)
+                   Assert.Equal(CDec(CommSys2.FMax), dlg._spnSysParam_2.Value)
+                   dlg._spnXTool_1.Value = 150
+                   dlg._spnSysParam_2.Value = 6.4D
+                   dlg.displayNanm.Checked = True
+                   dlg.cmdSave.PerformClick()
+                   Assert.Equal("Save Accepted", dlg.status.Text)
+                   CommSys1.XTool(0) = 0
+                   Assert.Equal(0S, Get160System())
+                   Assert.Equal(150.0, CommSys1.XTool(0))
+                   Assert.Equal(6.4, CommSys2.FMax)
+                   Assert.Equal(1.0, CommSys1.FreqDisp2)
+                   dlg._spnXTool_1.Value = 100
+                   dlg._spnSysParam_2.Value = 6
+                   dlg.displayThick.Checked = True
+                   dlg.cmdSave.PerformClick()
+                   dlg.cmdOK.PerformClick()
+               End Sub)
+        Ui.WaitFor(Function() Not dlg.Visible, 5, "the dialog to close")
+    End Sub
+End Class

@@ -64,8 +64,17 @@ Public Module Ui
     ''' </summary>
     Public Sub Post(ByVal action As Action)
         Start()
-        host.BeginInvoke(action)
+        postFailure = Nothing
+        host.BeginInvoke(New MethodInvoker(Sub()
+                                               Try
+                                                   action()
+                                               Catch ex As Exception
+                                                   postFailure = ex
+                                               End Try
+                                           End Sub))
     End Sub
+
+    Private postFailure As Exception
 
     ''' <summary>
     ''' Waits up to seconds for condition, checked on the UI thread, and fails if it never holds.
@@ -73,6 +82,7 @@ Public Module Ui
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 10, Optional ByVal what As String = "condition")
         Dim until As Date = Now.AddSeconds(seconds)
         Do
+            If postFailure IsNot Nothing Then Throw New Exception("in a posted call", postFailure)
             If Run(condition) Then Return
             Thread.Sleep(100)
         Loop While Now < until
