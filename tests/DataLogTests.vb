@@ -20,6 +20,7 @@ Public Class DataLogTests
     ''' </summary>
     Private Shared Sub LogARun(ByVal main As frmMain, ByVal file As String)
         Ui.Run(Sub() main.cmdStartStop.PerformClick())
+        Ui.WaitFor(Function() main.RunMode = RUN_MODE, 10, "START")
         Ui.WaitFor(Function() IO.File.Exists(file) AndAlso IO.File.ReadAllLines(file).Length > 6, 10, "rows in " & file)
         Ui.Run(Sub() main.cmdStartStop.PerformClick())
         Ui.WaitFor(Function() main.RunMode = STOP_MODE, 10, "STOP")
@@ -64,6 +65,7 @@ Public Class DataLogTests
                            dlg.spnEnd.Value = 1
                        End Sub)
         Ui.Run(Sub() main.cmdStartStop.PerformClick())
+        Ui.WaitFor(Function() main.RunMode = RUN_MODE, 10, "START")
         Threading.Thread.Sleep(2500)
         Ui.Run(Sub() main.cmdStartStop.PerformClick())
         Ui.WaitFor(Function() main.RunMode = STOP_MODE, 10, "STOP")

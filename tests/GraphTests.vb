@@ -27,6 +27,7 @@ Public Class GraphTests
     Public Sub ARunPlotsEveryGraphAndScrollsPastTheXRange()
         Dim main As frmMain = MainWindowTests.OpenMain()
         Ui.Run(Sub() main.cmdShutter.PerformClick())
+        Ui.WaitFor(Function() main.RunMode = RUN_MODE, 10, "a run")
         Ui.WaitFor(Function() main.avgRateGraph.lines(0).points > 3 And main.frequencyGraph.lines(5).points > 3, 10, "points")
         Ui.Run(Sub()
                    For Each g As ITF.ITFGraph In {main.sensorRateGraph, main.avgThickGraph, main.sensorThickGraph}

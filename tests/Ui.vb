@@ -64,17 +64,22 @@ Public Module Ui
     ''' </summary>
     Public Sub Post(ByVal action As Action)
         Start()
+        ' a dialog closed by the last posted call ends its modal loop first
+        WaitFor(Function() Not posted, 10, "the last posted call to return")
         postFailure = Nothing
+        posted = True
         host.BeginInvoke(New MethodInvoker(Sub()
                                                Try
                                                    action()
                                                Catch ex As Exception
                                                    postFailure = ex
                                                End Try
+                                               posted = False
                                            End Sub))
     End Sub
 
     Private postFailure As Exception
+    Private posted As Boolean
 
     ''' <summary>
     ''' Waits up to seconds for condition, checked on the UI thread, and fails if it never holds.
@@ -86,7 +91,8 @@ Public Module Ui
             If Run(condition) Then Return
             Thread.Sleep(100)
         Loop While Now < until
-        Assert.True(False, "timed out waiting for " & what)
+        Assert.True(False, "timed out waiting for " & what & "; open: " &
+                    Run(Function() String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & " " & f.Text))))
     End Sub
 
     ''' <summary>
