@@ -1,7 +1,5 @@
 Imports System.Threading
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Runs the program's forms on one thread with a message loop, as the program does, so that its
 ''' default form instances, timers and dialogs behave as they do for a user.
@@ -64,22 +62,22 @@ Public Module Ui
     ''' </summary>
     Public Sub Post(ByVal action As Action)
         Start()
-        ' a dialog closed by the last posted call ends its modal loop first
-        WaitFor(Function() Not posted, 10, "the last posted call to return")
+        ' a posted call whose dialog has closed ends its modal loop before another call is posted
+        WaitFor(Function() posted <= Application.OpenForms.Cast(Of Form).Count(Function(f) f.Visible AndAlso f.Modal), 30, "the last posted call to return")
         postFailure = Nothing
-        posted = True
+        Run(Sub() posted += 1)
         host.BeginInvoke(New MethodInvoker(Sub()
                                                Try
                                                    action()
                                                Catch ex As Exception
                                                    postFailure = ex
                                                End Try
-                                               posted = False
+                                               posted -= 1
                                            End Sub))
     End Sub
 
     Private postFailure As Exception
-    Private posted As Boolean
+    Private posted As Integer
 
     ''' <summary>
     ''' Waits up to seconds for condition, checked on the UI thread, and fails if it never holds.
@@ -87,7 +85,9 @@ Public Module Ui
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Double = 10, Optional ByVal what As String = "condition")
         Dim until As Date = Now.AddSeconds(seconds)
         Do
-            If postFailure IsNot Nothing Then Throw New Exception("in a posted call", postFailure)
+            Dim failure As Exception = postFailure
+            postFailure = Nothing
+            If failure IsNot Nothing Then Throw New Exception("in a posted call", failure)
             If Run(condition) Then Return
             Thread.Sleep(100)
         Loop While Now < until
@@ -106,4 +106,50 @@ Public Module Ui
                 End Function, 20, GetType(T).Name)
         Return found
     End Function
+
+    ''' <summary>
+    ''' Waits for a message box, presses its button with the given text and returns its message.
+    ''' </summary>
+    Public Function AnswerMessage(ByVal button As String, Optional ByVal seconds As Double = 20) As String
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
+                    Return box IsNot Nothing
+                End Function, seconds, "a message box")
+        Return Run(Function()
+                       Dim text As String = CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                       box.Controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                       Return text
+                   End Function)
+    End Function
+
+    ''' <summary>
+    ''' Waits for a file dialog, enters path as the file name and presses its Open or Save button.
+    ''' </summary>
+    Public Sub AnswerFileDialog(ByVal path As String)
+        Dim dialog As Form = Nothing
+        WaitFor(Function()
+                    dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
+                    Return dialog IsNot Nothing
+                End Function, 20, "a file dialog")
+        Run(Sub()
+                dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Waits for an input box, types text and presses OK.
+    ''' </summary>
+    Public Sub AnswerInput(ByVal text As String)
+        Dim box As Form = Nothing
+        WaitFor(Function()
+                    box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox)().Any())
+                    Return box IsNot Nothing
+                End Function, 20, "an input box")
+        Run(Sub()
+                box.Controls.OfType(Of TextBox)().First().Text = text
+                box.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+            End Sub)
+    End Sub
 End Module
