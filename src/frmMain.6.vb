@@ -578,16 +578,16 @@ Partial Friend Class frmMain
             .FileName = "Capture To Here.jpg"
 
             ' The dialog only picks a folder; the typed file name is dropped and only the part
-            ' before the last backslash is stored.
+            ' before the last separator is stored.
             If .ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 If saveFileDialog1.FileName <> "" Then
 
                     Dim index As Integer
 
                     folder = .FileName()
-                    index = folder.LastIndexOf("\")
+                    index = folder.LastIndexOf(System.IO.Path.DirectorySeparatorChar)
 
-                    ' With no backslash, or one only at position 0, the whole name is stored as
+                    ' With no separator, or one only at position 0, the whole name is stored as
                     ' the folder.
                     If index > 0 Then
                         folder = folder.Substring(0, index)

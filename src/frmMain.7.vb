@@ -103,9 +103,9 @@ Partial Class frmMain
             ' An unset or empty CaptureFolder falls back to a captures folder beside the
             ' executable.
             If IsNothing(folder) Or folder = "" Then
-                folder = My.Application.Info.DirectoryPath & "\captures\"
-            ElseIf Not folder.EndsWith("\") Then
-                folder += "\"
+                folder = My.Application.Info.DirectoryPath & System.IO.Path.DirectorySeparatorChar & "captures" & System.IO.Path.DirectorySeparatorChar
+            ElseIf Not folder.EndsWith(System.IO.Path.DirectorySeparatorChar) Then
+                folder += System.IO.Path.DirectorySeparatorChar
             End If
 
             If Not System.IO.Directory.Exists(folder) Then
@@ -115,6 +115,8 @@ Partial Class frmMain
             ' The key to this text is that Forms.OnPaint will take a screenshot of the current form!
 
             Me.Refresh()
+            ' a newly shown graph paints from the message queue
+            Application.DoEvents()
             CaptureScreen()
 
             t = Now

@@ -13,6 +13,10 @@ Public Class MainWindowTests
         Dim shown As Boolean = Ui.Run(Function() MyProject.Forms.frmMain.Visible)
         If Not shown Then
             Ui.Run(Sub()
+                       ' under the test host Mono reads the text settings' defaults as empty
+                       For Each p As Configuration.SettingsProperty In MySettings.Default.Properties
+                           If "".Equals(MySettings.Default(p.Name)) Then MySettings.Default(p.Name) = p.DefaultValue
+                       Next
                        MySettings.Default.firstRun = False
                        MySettings.Default.CommType = COMM_ENET
                        MySettings.Default.EAddress = "127.0.0.1"

@@ -1,0 +1,46 @@
+Imports System.IO
+
+''' <summary>
+''' File > Print... to the PDF printer, and File > Print Screen to File.
+''' </summary>
+Public Class PrintTests
+
+    <Fact>
+    Public Sub CurrentAndAllViewsAreSavedAsJpgsInTheCaptureFolder()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "sqm160 captures")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        Ui.Post(Sub() main.SaveInFolderToolStripMenuItem.PerformClick())
+        Ui.AnswerFileDialog(Path.Combine(folder, "Capture To Here.jpg"))
+        Ui.WaitFor(Function() SQM160Comm.My.MySettings.Default.CaptureFolder = folder, 10, "the folder")
+        Ui.Run(Sub()
+                   main.mnuGraphChanRate.PerformClick()
+                   main.CurentViewToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim files() As String = Directory.GetFiles(folder, "*.jpg")
+        Assert.Single(files)
+        Assert.Contains(" Chan Rate Capture ", files(0))
+        Using image As Image = image.FromFile(files(0))
+            Assert.Equal(Ui.Run(Function() main.Size), image.Size)
+        End Using
+        Ui.Run(Sub() main.AllViewsToolStripMenuItem.PerformClick())
+        Assert.Equal(6, Directory.GetFiles(folder, "*.jpg").Length)
+        Ui.Run(Sub() Assert.Equal(2S, main.Graph))
+    End Sub
+
+    <Fact>
+    Public Sub PrintingAllViewsGivesPdfPages()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Dim pdfFolder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim before As Integer = If(Directory.Exists(pdfFolder), Directory.GetFiles(pdfFolder).Length, 0)
+        Ui.Post(Sub() main.mnuPrint.PerformClick())
+        Dim dialog As Form = Nothing
+        Ui.WaitFor(Function()
+                       dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = "Print")
+                       Return dialog IsNot Nothing
+                   End Function, 20, "the print dialog")
+        Ui.Run(Sub() dialog.AcceptButton.PerformClick())
+        Ui.WaitFor(Function() Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder).Length > before, 60, "a PDF")
+    End Sub
+End Class
