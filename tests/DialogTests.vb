@@ -29,6 +29,25 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub HelpIsOfferedOnlyWhenTheManualsAreInstalled()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Dim manual As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SQM_160 SM.htm")
+        IO.File.WriteAllText(manual, "<html></html>")
+        main = MainWindowTests.Restart(main)
+        Ui.Run(Sub()
+                   Assert.True(main.ToolStripMenuHelp.Enabled)
+                   Assert.True(main.SoftwareManualToolStripMenuItem.Available)
+                   Assert.False(main.UserManualToolStripMenuItem.Available)
+               End Sub)
+        IO.File.Delete(manual)
+        main = MainWindowTests.Restart(main)
+        Ui.Run(Sub()
+                   Assert.False(main.ToolStripMenuHelp.Enabled)
+                   Assert.Equal("Help Not Available", main.ToolStripMenuHelp.ToolTipText)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTitleVersionAndCopyright()
         Dim main As frmMain = MainWindowTests.OpenMain()
         Ui.Post(Sub() main.mnuHelpAbout.PerformClick())
@@ -50,14 +69,12 @@ Public Class DialogTests
                    main.mnuGraphAvgThk.PerformClick()
                    gsloginterval = 7
                    gbDataLogBound = False
-                   main.mnuFileExit.PerformClick()
                End Sub)
-        Ui.WaitFor(Function() Not main.Visible, 10, "the main window to close")
-        Ui.Run(Sub()
-                   gsloginterval = 1
-                   gbDataLogBound = True
-               End Sub)
-        main = MainWindowTests.OpenMain()
+        ' a new process starts with these unset
+        main = MainWindowTests.Restart(main, Sub()
+                                                 gsloginterval = 1
+                                                 gbDataLogBound = True
+                                             End Sub)
         Ui.Run(Sub()
                    Assert.Equal(THICK_DISPLAY, main.Display)
                    Assert.Equal("AvgThick", main.graphTabs.SelectedTab.Name)
@@ -97,5 +114,37 @@ Public Class SystemDialogTests
                    dlg.cmdOK.PerformClick()
                End Sub)
         Ui.WaitFor(Function() Not dlg.Visible, 5, "the dialog to close")
+    End Sub
+End Class
+
+Public Class UsbTests
+
+    <Fact>
+    Public Sub TheUsbDeviceIsListedAndGoesOnLine()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Ui.Post(Sub() main.mnuSetupComm.PerformClick())
+        Dim dlg As frmComm = Ui.OpenForm(Of frmComm)()
+        Ui.Run(Sub()
+                   dlg.optUSB.Checked = True
+                   Assert.Equal({"SQM160-0001"}, dlg.cboUSB.Items.Cast(Of String).ToArray())
+                   dlg.cboUSB.Text = "SQM160-0001"
+                   dlg.cmdConnect.PerformClick()
+                   Assert.True(OnLine)
+                   Assert.Equal(COMM_USB, CShort(gnCommType))
+               End Sub)
+        Ui.WaitFor(Function() Not dlg.Visible And main.status.Text.StartsWith("Stopped"), 10, "readings over USB")
+        Ui.Run(Sub()
+                   Assert.Equal(0S, Get160Film(2, 0))
+                   Assert.Equal(0S, Get160System())
+               End Sub)
+        Ui.WaitFor(Function() main._TxtData_9.Text <> "" And CommData.ChFreq(0) > 0, 10, "readings")
+        ' back to Ethernet for the other tests
+        Ui.Post(Sub() main.mnuSetupComm.PerformClick())
+        dlg = Ui.OpenForm(Of frmComm)()
+        Ui.Run(Sub()
+                   dlg.optEthernet.Checked = True
+                   dlg.cmdConnect.PerformClick()
+               End Sub)
+        Ui.WaitFor(Function() Not dlg.Visible And gnCommType = COMM_ENET And OnLine, 10, "Ethernet")
     End Sub
 End Class

@@ -42,6 +42,16 @@ Public Class MainWindowTests
         Return main
     End Function
 
+    ''' <summary>
+    ''' File > Exit, then a new start.
+    ''' </summary>
+    Friend Shared Function Restart(ByVal main As frmMain, Optional ByVal between As Action = Nothing) As frmMain
+        Ui.Run(Sub() main.mnuFileExit.PerformClick())
+        Ui.WaitFor(Function() Not main.Visible, 10, "the main window to close")
+        If between IsNot Nothing Then Ui.Run(between)
+        Return OpenMain()
+    End Function
+
     <Fact>
     Public Sub StartGoesOnLineAndShowsVersionFilmsAndGraphs()
         Dim main As frmMain = OpenMain()
