@@ -13,9 +13,12 @@ Public Class MainWindowTests
         Dim shown As Boolean = Ui.Run(Function() MyProject.Forms.frmMain.Visible)
         If Not shown Then
             Ui.Run(Sub()
-                       ' under the test host Mono reads the text settings' defaults as empty
+                       ' Mono saves a setting that was never set as an empty value, which the main
+                       ' window's Reload then reads back as "": each one is set before the save, an
+                       ' empty one left by an earlier run to its default
                        For Each p As Configuration.SettingsProperty In MySettings.Default.Properties
-                           If "".Equals(MySettings.Default(p.Name)) Then MySettings.Default(p.Name) = p.DefaultValue
+                           Dim value As Object = MySettings.Default(p.Name)
+                           MySettings.Default(p.Name) = If("".Equals(value), p.DefaultValue, value)
                        Next
                        MySettings.Default.firstRun = False
                        MySettings.Default.CommType = COMM_ENET
