@@ -602,6 +602,8 @@ Partial Friend Class frmMain
 
     ' Creates a Bitmap and copies the current screen into it
     Private Function CaptureScreen() As Bitmap
+        ' a newly shown view, and what a closed dialog or menu uncovered, paint from the message queue
+        Application.DoEvents()
 
         ' CopyFromScreen copies whatever is on screen over the form's area, including overlapping
         ' windows. The size includes the window frame.

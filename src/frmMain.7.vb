@@ -115,8 +115,6 @@ Partial Class frmMain
             ' The key to this text is that Forms.OnPaint will take a screenshot of the current form!
 
             Me.Refresh()
-            ' a newly shown graph paints from the message queue
-            Application.DoEvents()
             CaptureScreen()
 
             t = Now

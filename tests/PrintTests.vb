@@ -42,5 +42,18 @@ Public Class PrintTests
                    End Function, 20, "the print dialog")
         Ui.Run(Sub() dialog.AcceptButton.PerformClick())
         Ui.WaitFor(Function() Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder).Length > before, 60, "a PDF")
+        ' the Average Rate page holds the graph as painted: its plot area is mostly black
+        Ui.Run(Sub()
+                   Dim page As Bitmap = GetType(frmMain).GetField("screenImageAvgRate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)
+                   Dim area As New Rectangle(main.avgRateGraph.PointToScreen(Point.Empty) - New Size(main.Location), main.avgRateGraph.Size)
+                   Dim black As Integer = 0, all As Integer = 0
+                   For x As Integer = area.Left + 60 To area.Right - 15 Step 4
+                       For y As Integer = area.Top + 40 To area.Bottom - 40 Step 4
+                           all += 1
+                           If page.GetPixel(x, y).ToArgb() = Color.Black.ToArgb() Then black += 1
+                       Next
+                   Next
+                   Assert.True(black > all / 2, black & " of " & all & " points black")
+               End Sub)
     End Sub
 End Class
