@@ -55,7 +55,9 @@ Partial Friend Class frmMain
         glLogEnd = My.Settings.DLogEnd
         gsloginterval = My.Settings.DLogInterval
         gbDataLogBound = My.Settings.dataLogBound
-        filmSelected = CType(My.Settings.FilmSelected, String)
+        ' The film list holds the monitor's eight-character names, but the settings reader drops
+        ' their trailing spaces, so the name is padded back to eight.
+        filmSelected = LSet(My.Settings.FilmSelected, 8)
 
         ' Sensor and mode values go straight from the settings with no range check. Whatever was
         ' last saved is what the program starts with.

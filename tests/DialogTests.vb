@@ -69,19 +69,32 @@ Public Class DialogTests
                    main.mnuGraphAvgThk.PerformClick()
                    gsloginterval = 7
                    gbDataLogBound = False
+                   ' film 4 as COPPER, a name shorter than the monitor's eight characters
+                   CommFilm(4).FilmName = "COPPER  "
+                   CommFilm(4).Density = 8.93
+                   CommFilm(4).Tooling = 100
+                   CommFilm(4).ZFactor = 0.44
+                   CommFilm(4).Thick = 0.8
+                   CommFilm(4).SensAvg = 1
+                   Assert.Equal(0S, Set160Film(4))
+                   main.loadInstrumentFilms()
+                   main.cboFilms.SelectedIndex = 3
                End Sub)
         ' a new process starts with these unset
         main = MainWindowTests.Restart(main, Sub()
                                                  gsloginterval = 1
                                                  gbDataLogBound = True
                                              End Sub)
+        Ui.WaitFor(Function() main.cboFilms.SelectedIndex = 3 And ActiveFilm = 4 And main._TxtData_9.Text = "0.800", 10, "film 4 chosen and active")
         Ui.Run(Sub()
                    Assert.Equal(THICK_DISPLAY, main.Display)
                    Assert.Equal("AvgThick", main.graphTabs.SelectedTab.Name)
                    Assert.Equal(7.0F, gsloginterval)
                    Assert.False(gbDataLogBound)
                    main.mnuSensorRate.PerformClick()
+                   main.cboFilms.SelectedIndex = 0
                End Sub)
+        Ui.WaitFor(Function() ActiveFilm = 1, 10, "film 1 active")
     End Sub
 End Class
 
