@@ -318,6 +318,11 @@ Partial Friend Class frmMain
         If (DBFileName <> "UploadData.xml") Then
             My.Settings.DBFileName = DBFileName
         End If
+        ' Mono saves a setting that was never assigned as an empty value, which reads back as an
+        ' empty colour or text, so every setting is assigned what it holds.
+        For Each p As System.Configuration.SettingsProperty In My.Settings.Properties
+            My.Settings(p.Name) = My.Settings(p.Name)
+        Next
         ' Nothing assigned above persists until this call. An exception earlier in the method
         ' leaves the previous saved settings as they were.
         My.Settings.Save()

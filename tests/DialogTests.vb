@@ -79,6 +79,9 @@ Public Class DialogTests
                    Assert.Equal(0S, Set160Film(4))
                    main.loadInstrumentFilms()
                    main.cboFilms.SelectedIndex = 3
+                   ' a line colour as on a new machine: at its default and never set
+                   MySettings.Default.PropertyValues.Remove("Line1Color")
+                   MySettings.Default.PropertyValues.Add(New Configuration.SettingsPropertyValue(MySettings.Default.Properties("Line1Color")))
                End Sub)
         ' a new process starts with these unset
         main = MainWindowTests.Restart(main, Sub()
@@ -91,6 +94,7 @@ Public Class DialogTests
                    Assert.Equal("AvgThick", main.graphTabs.SelectedTab.Name)
                    Assert.Equal(7.0F, gsloginterval)
                    Assert.False(gbDataLogBound)
+                   Assert.Equal(Color.Lime, main.avgRateGraph.lines(0).color)
                    main.mnuSensorRate.PerformClick()
                    main.cboFilms.SelectedIndex = 0
                End Sub)
