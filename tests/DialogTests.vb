@@ -70,13 +70,7 @@ Public Class DialogTests
                    gsloginterval = 7
                    gbDataLogBound = False
                    ' film 4 as COPPER, a name shorter than the monitor's eight characters
-                   CommFilm(4).FilmName = "COPPER  "
-                   CommFilm(4).Density = 8.93
-                   CommFilm(4).Tooling = 100
-                   CommFilm(4).ZFactor = 0.44
-                   CommFilm(4).Thick = 0.8
-                   CommFilm(4).SensAvg = 1
-                   Assert.Equal(0S, Set160Film(4))
+                   MainWindowTests.WriteFilm(4, "COPPER  ", 8.93, 100, 0.44, 0.8)
                    main.loadInstrumentFilms()
                    main.cboFilms.SelectedIndex = 3
                    ' a line colour as on a new machine: at its default and never set

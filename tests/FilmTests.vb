@@ -106,13 +106,7 @@ Public Class FilmTests
         Dim main As frmMain = MainWindowTests.OpenMain()
         Dim dlg As FilmTerms = OpenFilms(main, Path.Combine(folder, "defaultDB.xml").Replace("defaultDB", "monitor"))
         Ui.Run(Sub()
-                   CommFilm(7).FilmName = "SILVER  "
-                   CommFilm(7).Density = 10.5
-                   CommFilm(7).Tooling = 90
-                   CommFilm(7).ZFactor = 0.53
-                   CommFilm(7).Thick = 1
-                   CommFilm(7).SensAvg = 1
-                   Assert.Equal(0S, Set160Film(7))
+                   MainWindowTests.WriteFilm(7, "SILVER  ", 10.5, 90, 0.53, 1)
                    dlg.cmdUpload.PerformClick()
                    Assert.EndsWith("UploadData.xml", modUtil.DBFileName)
                    Assert.Equal("SILVER", dlg.lstDBFilms.Items(6).ToString.Trim)

@@ -121,13 +121,7 @@ Public Class MainWindowTests
     Public Sub ChoosingAFilmMakesItActiveOnTheMonitor()
         Dim main As frmMain = OpenMain()
         Ui.Run(Sub()
-                   CommFilm(5).FilmName = "FILM 5  "
-                   CommFilm(5).Density = 2.7
-                   CommFilm(5).Tooling = 100
-                   CommFilm(5).ZFactor = 1
-                   CommFilm(5).Thick = 1.234
-                   CommFilm(5).SensAvg = 1
-                   Assert.Equal(0S, Set160Film(5))
+                   WriteFilm(5, "FILM 5  ", 2.7, 100, 1, 1.234)
                    main.cboFilms.SelectedIndex = 4
                End Sub)
         Ui.WaitFor(Function() ActiveFilm = 5 And main._TxtData_9.Text = "1.234", 10, "film 5 active")
@@ -144,6 +138,19 @@ Public Class MainWindowTests
         Ui.WaitFor(Function() main._LblData_8.Text = "Freq 6 (Hz)" And Val(main._TxtData_8.Text) > 5000000, 10, "frequency display")
         Ui.Run(Sub() main.mnuSensorRate.PerformClick())
         Ui.WaitFor(Function() main._LblData_3.Text = "Rate 1 (A/s)" And main._TxtData_3.Text = "0.00", 10, "rate display")
+    End Sub
+
+    ''' <summary>
+    ''' Writes film n to the monitor, averaged over sensor 1.
+    ''' </summary>
+    Friend Shared Sub WriteFilm(ByVal n As Short, ByVal name As String, ByVal density As Double, ByVal tooling As Double, ByVal zFactor As Double, ByVal thick As Double)
+        CommFilm(n).FilmName = name
+        CommFilm(n).Density = density
+        CommFilm(n).Tooling = tooling
+        CommFilm(n).ZFactor = zFactor
+        CommFilm(n).Thick = thick
+        CommFilm(n).SensAvg = 1
+        Assert.Equal(0S, Set160Film(n))
     End Sub
 
     Private Shared Function ThkString(ByVal value As Double) As String
