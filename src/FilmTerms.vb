@@ -97,6 +97,8 @@ Public Class FilmTerms
     Private Sub dbcMaterial_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dbcMaterial.SelectedIndexChanged
         Dim mat As MaterialType
         Dim matname As String = dbcMaterial.SelectedItem
+        ' A cleared selection names no material, and the film is left as it is.
+        If dbcMaterial.SelectedIndex < 0 Then Exit Sub
         mat = findMaterial(matname)
         If Not IsNothing(mat) Then
             dbcMaterial.SelectedIndex = dbcMaterial.FindStringExact(matname)
@@ -122,7 +124,8 @@ Public Class FilmTerms
             .DefaultExt = "xml"
             .InitialDirectory = My.Application.Info.DirectoryPath
             .FileName = openDialog.FileName
-            .ShowDialog()
+            ' Cancel leaves no file name, so nothing is copied.
+            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then .FileName = ""
         End With
         ' Copying the file onto itself is skipped.
         If (FileSelect.FileName <> "") And (FileSelect.FileName <> modUtil.DBFileName) Then
@@ -145,7 +148,7 @@ Public Class FilmTerms
             .Filter = "DB Files (*.xml)|*.xml"
             .FilterIndex = 1
             .InitialDirectory = My.Application.Info.DirectoryPath
-            .ShowDialog()
+            If .ShowDialog() <> Windows.Forms.DialogResult.OK Then .FileName = ""
         End With
         If openDialog.FileName <> "" Then
             modUtil.DBFileName = openDialog.FileName
@@ -204,7 +207,7 @@ Public Class FilmTerms
                     .Filter = "xml Files (*.xml)|*.xml"
                     .FilterIndex = 1
                     .InitialDirectory = My.Application.Info.DirectoryPath
-                    .ShowDialog()
+                    If .ShowDialog() <> Windows.Forms.DialogResult.OK Then .FileName = ""
                 End With
                 If openDialog.FileName <> "" Then
                     modUtil.DBFileName = openDialog.FileName
@@ -261,8 +264,9 @@ Public Class FilmTerms
             ' setting is put back at the end.
             dbRO = True
             lstDBFilms.Items.Clear()
+            ' A failed upload leaves the slots after the last film read empty; they are not listed.
             For i = 0 To films.Length - 1
-                lstDBFilms.Items.Add(films(i).FilmName)
+                If Not IsNothing(films(i)) Then lstDBFilms.Items.Add(films(i).FilmName)
             Next i
             dbcMaterial.Items.Clear()
             For i = 0 To materials.Length - 1
@@ -270,7 +274,7 @@ Public Class FilmTerms
             Next i
             enableControls(modComm.OnLine)
             ' Selecting index 0 fires ShowDBFilm for the first film.
-            lstDBFilms.SelectedIndex = 0
+            If lstDBFilms.Items.Count > 0 Then lstDBFilms.SelectedIndex = 0
             ' The caption keeps the part after the last backslash: "dir\monitor.xml" shows
             ' "monitor.xml".
             Dim tmp() As String = modUtil.DBFileName.Split("\")
@@ -654,6 +658,7 @@ Public Class FilmTerms
         For i = 1 To 98
             addFilm(i, "FILM " & i.ToString, "UserMat1", 100.0, 0.5, 0.0, 0, 1)
         Next i
+        addMaterial(New MaterialType With {.MaterialName = "UserMat1", .Density = 1.0, .ZFactor = 1.0})
         addMaterial("UserMat1", 1.0, 1.0)
     End Sub
 
@@ -699,7 +704,8 @@ Public Class FilmTerms
                 material = findMaterial(matname)
                 ' Clearing to -1 before picking the match makes SelectedIndexChanged fire even
                 ' when this film uses the same material as the last one. So the material's density
-                ' and Z factor are always copied into this film, and the file is rewritten.
+                ' and Z factor are always copied into this film, and the file is rewritten. A
+                ' material that is not in the list leaves the selection cleared and the film as it is.
                 dbcMaterial.SelectedIndex = -1
                 dbcMaterial.SelectedIndex = dbcMaterial.FindStringExact(matname)
 
@@ -962,8 +968,11 @@ Public Class FilmTerms
                             iSensAvg = 3
                         End If
                         ' The film is read back into CommFilm(0) and compared with the values
-                        ' loaded on the form.
-                        Get160Film(ifilm, 0)
+                        ' loaded on the form. A failed read ends the check.
+                        If Get160Film(ifilm, 0) <> 0 Then
+                            MsgBox("Error reading Film number " & ifilm, MsgBoxStyle.Critical, "Verify Error!")
+                            Exit For
+                        End If
                         ' Names compare ignoring case and surrounding spaces, since stored names
                         ' are padded to 8 characters.
                         If UCase$(Trim$(CommFilm(0).FilmName)) <> _
@@ -1071,11 +1080,11 @@ Public Class FilmTerms
         Dim fdata As FilmType
         Dim mdata As MaterialType
         ' Any failing step is skipped silently, so CommFilm(FNum) may keep a mix of new and
-        ' earlier values.
+        ' earlier values. A name that is not found marks the film "NotAFilm".
         On Error Resume Next
 
         film = findFilm(FName)
-        If Not IsNothing(films) Then
+        If Not IsNothing(film) Then
             fdata = film
             CommFilm(FNum).FilmNum = FNum
             CommFilm(FNum).FilmName = fdata.FilmName
@@ -1329,7 +1338,13 @@ Public Class FilmTerms
         If (0.5 <= newValue) And (newValue <= 99.99) Then
             Dim item As Integer = dbcMaterial.SelectedIndex
             ' Density belongs to the selected material, so every film using it changes. The film's
-            ' own Density field is left as it is.
+            ' own Density field is left as it is, and holds the value only when its material is
+            ' not in the list.
+            If item < 0 Then
+                films(filmRow).Density = newValue
+                UpdateFilm(filmRow)
+                Exit Sub
+            End If
             materials(item).Density = newValue
             UpdateMaterial(dbcMaterial.SelectedItem, newValue, toDouble(txtParam_4.Text))
         Else
@@ -1343,6 +1358,11 @@ Public Class FilmTerms
         newValue = toDouble(txtParam_4.Text)
         If (0.1 <= newValue) And (newValue <= 9.99) Then
             Dim item As Integer = dbcMaterial.SelectedIndex
+            If item < 0 Then
+                films(filmRow).ZFactor = newValue
+                UpdateFilm(filmRow)
+                Exit Sub
+            End If
             materials(item).ZFactor = newValue
             UpdateMaterial(dbcMaterial.SelectedItem, toDouble(txtParam_2.Text), newValue)
         Else

@@ -117,6 +117,33 @@ Public Class FilmTests
         Ui.Post(Sub() dlg.cmdDefaults.PerformClick())
         Assert.Contains("FACTORY DEFAULT", Ui.AnswerMessage("OK"))
         Ui.WaitFor(Function() Get160Film(7, 0) = 0 AndAlso CommFilm(0).FilmName.Trim = "FILM 7", 10, "factory films")
+        ' an upload that cannot read a film lists only the films read before it
+        Ui.Run(Sub() CommStatus = COMM_BUSY)
+        Ui.Post(Sub() dlg.cmdUpload.PerformClick())
+        Assert.Contains("Error reading Film number 1", Ui.AnswerMessage("OK"))
+        Ui.WaitFor(Function() dlg.cmdUpload.Enabled, 10, "the upload to end")
+        Ui.Run(Sub()
+                   ResetCommStatus()
+                   Assert.Equal(0, dlg.lstDBFilms.Items.Count)
+               End Sub)
+        CloseFilms(main, dlg)
+    End Sub
+
+    <Fact>
+    Public Sub AFilmWhoseMaterialIsNotListedKeepsItAndTakesItsOwnDensity()
+        Dim main As frmMain = MainWindowTests.OpenMain()
+        Dim db As String = Path.Combine(folder, "unlisted.xml")
+        File.WriteAllText(db, File.ReadAllText(Path.Combine(folder, "defaultDB.xml")).Replace("name=""FILM 2  "" material=""UserMat1"" density=""1""", "name=""FILM 2  "" material=""Quartz"" density=""2.5"""))
+        Dim dlg As FilmTerms = OpenFilms(main, db)
+        Ui.Post(Sub() dlg.lstDBFilms.SelectedIndex = 1)
+        Ui.WaitFor(Function() dlg.txtParam_2.Text = "2.5" And dlg.dbcMaterial.SelectedIndex = -1, 10, "film 2 with its density")
+        Enter(dlg, dlg.txtParam_2, "3.5")
+        Ui.Run(Sub()
+                   dlg.lstDBFilms.SelectedIndex = 0
+                   dlg.lstDBFilms.SelectedIndex = 1
+                   Assert.Equal("3.5", dlg.txtParam_2.Text)
+               End Sub)
+        Assert.Contains("name=""FILM 2  "" material=""Quartz"" density=""3.5""", File.ReadAllText(db))
         CloseFilms(main, dlg)
     End Sub
 
@@ -139,6 +166,16 @@ Public Class FilmTests
         Ui.Post(Sub() dlg.mnuFileOpen.PerformClick())
         Ui.AnswerFileDialog(created)
         Ui.WaitFor(Function() dlg.Text.EndsWith("sqm160 new.xml]"), 20, "the opened database")
+        ' a cancelled Save As leaves the working file and the opened one as they were
+        File.Delete(copy)
+        Ui.Post(Sub() dlg.mnuSaveAs.PerformClick())
+        Ui.AnswerFileDialog(copy)
+        Ui.WaitFor(Function() dlg.Text.EndsWith("sqm160 copy.xml]"), 20, "the copy")
+        Dim opened As String = File.ReadAllText(created)
+        Ui.Post(Sub() dlg.mnuSaveAs.PerformClick())
+        Ui.AnswerFileDialog(Nothing)
+        Assert.Equal(copy, Ui.Run(Function() modUtil.DBFileName))
+        Assert.Equal(opened, File.ReadAllText(created))
         CloseFilms(main, dlg)
     End Sub
 End Class

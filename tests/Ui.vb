@@ -124,7 +124,8 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Waits for a file dialog, enters path as the file name and presses its Open or Save button.
+    ''' Waits for a file dialog, enters path as the file name and presses its Open or Save button,
+    ''' or Cancel for no path, and waits until the call that showed it has gone on.
     ''' </summary>
     Public Sub AnswerFileDialog(ByVal path As String)
         Dim dialog As Form = Nothing
@@ -133,9 +134,14 @@ Public Module Ui
                     Return dialog IsNot Nothing
                 End Function, 20, "a file dialog")
         Run(Sub()
-                dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                If path Is Nothing Then
+                    dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick()
+                Else
+                    dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                    dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
+                End If
             End Sub)
+        WaitFor(Function() Not dialog.Visible, 20, "the file dialog to close")
     End Sub
 
     ''' <summary>
