@@ -183,6 +183,8 @@ Partial Friend Class frmMain
                 PlotData(nPoints, LastSample)
 
             Case Is < LastSample
+                ' the samples from LastSample to the end of the buffer, then those from its start
+                nPoints = 500 - LastSample
                 PlotData(nPoints, LastSample)
                 PlotData(Sample, StartSample)
         End Select
@@ -802,7 +804,7 @@ Partial Friend Class frmMain
                 If activeIndex >= 0 Then
                     cboFilms.SelectedIndex = activeIndex
                 End If
-            Else
+            ElseIf cboFilms.Items.Count > 0 Then
                 cboFilms.SelectedIndex = 0
             End If
 

@@ -265,6 +265,7 @@ Partial Friend Class frmMain
         End With
 
         With avgThickGraph
+            My.Settings.AvgThickGraphTitle = .mainTitle
             My.Settings.AvgThickSolidYZero = .yGridSolidZero
             My.Settings.AvgThickGraphYMin = .lines.Item(0).yMinRange
             My.Settings.AvgThickGraphYMax = .lines.Item(0).yMaxRange

@@ -184,7 +184,7 @@ Partial Friend Class frmMain
             .yAxisEnabled = My.Settings.SensorThickYAxisEnable
             .yAxisTickResolution = My.Settings.SensorThickYTickResolution
 
-            .xGridEnable = My.Settings.SensorThickGraphYGridEnable
+            .yGridEnable = My.Settings.SensorThickGraphYGridEnable
             .yGridResolution = My.Settings.SensorThickGraphYGridResolution
             .yAxisDigits = 2
             .xAxisTextMajorInterval = My.Settings.xAxisTextMajorInterval
@@ -222,7 +222,7 @@ Partial Friend Class frmMain
             .xAxisTickResolution = My.Settings.FrequencyXTickResolution
             .yAxisEnabled = My.Settings.FrequencyYAxisEnable
             .yAxisTickResolution = My.Settings.FrequencyYTickResolution
-            .xGridEnable = My.Settings.FrequencyGraphYGridEnable
+            .yGridEnable = My.Settings.FrequencyGraphYGridEnable
             .yGridResolution = My.Settings.FrequencyGraphYGridResolution
             .yAxisDigits = 2
             .xAxisTextMajorInterval = My.Settings.xAxisTextMajorInterval
@@ -613,13 +613,15 @@ Partial Friend Class frmMain
         screenImage = New Bitmap(s.Width, s.Height, myGraphics)
         Dim memoryGraphics As Graphics = Graphics.FromImage(screenImage)
         memoryGraphics.CopyFromScreen(Me.Location.X, Me.Location.Y, 0, 0, s)
+        memoryGraphics.Dispose()
+        myGraphics.Dispose()
         CaptureScreen = screenImage
     End Function
     Private Sub pd_PrintPages(ByVal sender As Object, _
                       ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
 
         ' Pages print from screenImageIndex. A value of -1 prints only screenImage as one page.
-        ' Starting at 0 steps through five stored images, one per page, then resets the index to
+        ' Starting at 0 steps through six stored images, one per page, then resets the index to
         ' 0.
         Dim imageRec As RectangleF
         Dim screenRatio As Single
@@ -699,17 +701,17 @@ Partial Friend Class frmMain
                     imageRec.Width = imageRec.Height / imageRatio
                 End If
                 ev.Graphics.DrawImage(screenImageChanThick, imageRec)
-                screenImageIndex = 0
-                ev.HasMorePages = False
+                screenImageIndex = 5
+                ev.HasMorePages = True
 
-            Case 5
-                imageRatio = (screenImageChanThick.Height / screenImageChanThick.Width)
+            Case 5 'Frequency
+                imageRatio = (screenImageFrequency.Height / screenImageFrequency.Width)
                 If imageRatio < screenRatio Then
                     imageRec.Height = imageRec.Width * imageRatio
                 Else
                     imageRec.Width = imageRec.Height / imageRatio
                 End If
-                ev.Graphics.DrawImage(screenImageChanThick, imageRec)
+                ev.Graphics.DrawImage(screenImageFrequency, imageRec)
                 screenImageIndex = 0
                 ev.HasMorePages = False
         End Select

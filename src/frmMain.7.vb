@@ -10,10 +10,10 @@ Partial Class frmMain
         ' prints the window to selectedPrinter.PrinterName
         Dim bCurentTopLevel As Boolean
         Try
+            bCurentTopLevel = TopLevel
             ' AllPages captures every graph in turn. Any other range prints only the view
             ' currently shown.
             If selectedPrinter.PrintRange = Printing.PrintRange.AllPages Then
-                bCurentTopLevel = TopLevel
                 Me.SetTopLevel(True)
                 ' Graph is set before Refresh so the repaint shows that graph before it is
                 ' captured.
@@ -41,7 +41,7 @@ Partial Class frmMain
 
                 Graph = 5
                 Me.Refresh()
-                screenImageChanThick = CaptureScreen()
+                screenImageFrequency = CaptureScreen()
 
                 screenImageIndex = 0
 
@@ -65,7 +65,7 @@ Partial Class frmMain
             MessageBox.Show(ex.Message)
         End Try
 
-        Me.SetTopLevel(TopLevel)
+        Me.SetTopLevel(bCurentTopLevel)
     End Sub
 
     ''' <summary>
@@ -200,7 +200,7 @@ Partial Class frmMain
         sensorThickGraph.Width = SensorThick.Width - sensorThickGraph.Location.X
         sensorThickGraph.Height = SensorThick.Height - sensorThickGraph.Location.Y
     End Sub
-    Private Sub Frequency_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles SensorThick.Resize
+    Private Sub Frequency_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Frequency.Resize
         frequencyGraph.Width = Frequency.Width - frequencyGraph.Location.X
         frequencyGraph.Height = Frequency.Height - frequencyGraph.Location.Y
     End Sub

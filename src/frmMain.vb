@@ -130,6 +130,7 @@ Partial Friend Class frmMain
     Dim screenImageChanRate As System.Drawing.Bitmap
     Dim screenImageAvgThick As System.Drawing.Bitmap
     Dim screenImageChanThick As System.Drawing.Bitmap
+    Dim screenImageFrequency As System.Drawing.Bitmap
 
     Dim printView As Integer
     Dim bResizing As Boolean = False

@@ -104,7 +104,10 @@ Friend Class frmSystem
         End If
 
         tmp = modCommSystem.CommSys2.TMin
-        _spnSysParam_5.Value = tmp
+        ' An out-of-range minimum thickness leaves the spinner unchanged, as the maximum does.
+        If tmp <= CType(_spnSysParam_5.Maximum, Single) And tmp >= CType(_spnSysParam_5.Minimum, Single) Then
+            _spnSysParam_5.Value = tmp
+        End If
 
         tmp = modCommSystem.CommSys2.TMax
         ' An out-of-range maximum thickness likewise leaves the spinner unchanged.

@@ -212,11 +212,12 @@ L1:
             If (nPosition < 0) Then nPosition = 0
             ' The path stops before the last backslash, so it never ends with one.
             sPath = sFileName.Substring(0, nPosition)
-            If (UCase(sPath) = UCase(My.Application.Info.DirectoryPath & "\") Or sPath = "") Then
-                ShowFileName = sPath
+            ' A file in the application folder, or with no folder, shows its name alone.
+            If (UCase(sPath) = UCase(My.Application.Info.DirectoryPath) Or sPath = "") Then
+                ShowFileName = sFileName.Substring(sFileName.LastIndexOf("\") + 1)
             Else
                 If (Len(sFileName) > 30) Then
-                    ShowFileName = VB.Left(sFileName, 10) & "...\" & sPath
+                    ShowFileName = VB.Left(sFileName, 10) & "...\" & sFileName.Substring(sFileName.LastIndexOf("\") + 1)
                 Else
                     ShowFileName = sFileName
                 End If

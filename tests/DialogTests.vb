@@ -101,6 +101,8 @@ Public Class SystemDialogTests
     <Fact>
     Public Sub SystemParametersAreReadFromAndSavedToTheMonitor()
         Dim main As frmMain = MainWindowTests.OpenMain()
+        ' a minimum thickness out of the spinner's range, as a monitor may hold it
+        Ui.Run(Sub() CommSys2.TMin = 10000)
         Ui.Post(Sub() main.mnuSetupSystem.PerformClick())
         Dim dlg As frmSystem = Ui.OpenForm(Of frmSystem)()
         Ui.Run(Sub()

@@ -20,6 +20,10 @@ Public Class GraphTests
                    main.graphTabs.SelectTab("ActivityTab")
                    Assert.Equal(0S, main.Graph)
                    Assert.False(main.mnuGraphChanFreq.Checked)
+                   ' the frequency graph follows its own page as the window is resized
+                   main.Width += 40
+                   main.Width -= 40
+                   Assert.Equal(main.Frequency.Width - main.frequencyGraph.Left, main.frequencyGraph.Width)
                End Sub)
     End Sub
 
@@ -42,6 +46,15 @@ Public Class GraphTests
                    g5.appendData(1, {New PointF(g5.xMaxRange + 1, 0)})
                    Assert.Equal(width * 1.25F, g5.xMaxRange, 3)
                    Assert.Equal(width * 0.25F, g5.xMinRange, 3)
+                   ' the buffer of 500 samples wraps: its last sample is plotted with the first new one
+                   Dim field = Function(name As String) GetType(frmMain).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   field("Sample").SetValue(main, 498S)
+                   field("LastSample").SetValue(main, 498S)
+                   Dim before As Integer = main.avgRateGraph.lines(0).points
+                   For k As Integer = 1 To 3
+                       main.ReadSQM()
+                   Next
+                   Assert.Equal(before + 3, main.avgRateGraph.lines(0).points)
                End Sub)
     End Sub
 

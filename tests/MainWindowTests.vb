@@ -127,6 +127,15 @@ Public Class MainWindowTests
         Ui.WaitFor(Function() ActiveFilm = 5 And main._TxtData_9.Text = "1.234", 10, "film 5 active")
         Ui.Run(Sub() main.cboFilms.SelectedIndex = 0)
         Ui.WaitFor(Function() ActiveFilm = 1, 10, "film 1 active")
+        ' films that cannot be read leave the list empty, then a new read fills it
+        Ui.Post(Sub()
+                    CommStatus = COMM_BUSY
+                    main.loadInstrumentFilms()
+                    ResetCommStatus()
+                    Assert.Equal(0, main.cboFilms.Items.Count)
+                    main.loadInstrumentFilms()
+                End Sub)
+        Ui.WaitFor(Function() main.cboFilms.Items.Count = 99 And main.cboFilms.SelectedIndex = 0, 20, "the films read again")
     End Sub
 
     <Fact>

@@ -42,6 +42,10 @@ Public Class PrintTests
                    End Function, 20, "the print dialog")
         Ui.Run(Sub() dialog.AcceptButton.PerformClick())
         Ui.WaitFor(Function() Directory.Exists(pdfFolder) AndAlso Directory.GetFiles(pdfFolder).Length > before, 60, "a PDF")
+        ' a page for each view, the frequency graph last
+        Dim pdf As String = Directory.GetFiles(pdfFolder).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
+        Ui.WaitFor(Function() File.ReadAllText(pdf).Contains("%%EOF"), 30, "the whole PDF")
+        Assert.Contains("/Count 6", File.ReadAllText(pdf))
         ' the Average Rate page holds the graph as painted: its plot area is mostly black
         Ui.Run(Sub()
                    Dim page As Bitmap = GetType(frmMain).GetField("screenImageAvgRate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main)
