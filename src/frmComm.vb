@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Imports System.IO.Ports
-Imports System.Net.Sockets
 
 ''' <summary>
 ''' Picks the link to the monitor: an RS-232 port and baud rate, a USB device, or an Ethernet host
@@ -92,8 +91,6 @@ Friend Class frmComm
         gsUSBSerNum = cboUSB.Text
         gsEAddress = txtEAddress.Text.Trim
         gsEPort = txtEPort.Text.Trim
-        ' A TcpClient connects only once, so each Ethernet connection needs a new one.
-        net = New TcpClient
 
         If CommInit() Then
             lblStatus.Text = "On Line - Ver. " & Trim(Version)

@@ -86,7 +86,7 @@ Module modComm
     Public mlVersionMinor As Integer
 
     Private Function FindUSBInstrument(ByVal SerNum As String) As Boolean
-        Dim lhUSB As Integer
+        Dim lhUSB As Long
         Dim lnNumDevs As Integer
         Dim lnRC As Integer
         Dim ln As Integer
@@ -200,8 +200,11 @@ Module modComm
             Case 2
                 netPort = gsEPort
                 netHost = gsEAddress
+                ' A TcpClient connects only once, so the link is closed and a new client connects.
                 ' The port text is converted to Integer; non-numeric text throws and goes to
                 ' MyCatch.
+                net.Close()
+                net = New TcpClient
                 net.Connect(gsEAddress, gsEPort)
                 If net.Connected Then
                     netstream = net.GetStream()
@@ -290,15 +293,14 @@ MyCatch:
                 Do While (cmd(lnIdx) = " "c) And (lnIdx < lnLen - 1)
                     lnIdx += 1
                 Loop
-                ' blindly count next
+                ' count each hex digit pair, the only bytes the rebuild below writes
                 If lnIdx + 1 < lnLen Then
                     ' skip character if it's followed by a hexdigit
-                    ' count only spaces not part of a hex digit pair
                     If isHexDigit(cmd(lnIdx)) And isHexDigit(cmd(lnIdx + 1)) Then
                         ' skip next
                         lnIdx += 1
+                        lnByteCnt += 1
                     End If
-                    lnByteCnt += 1
                 End If
             Next
 
@@ -319,7 +321,7 @@ MyCatch:
             ' e.g. Asc(#\x39#) will yield 57, the '9' character
             For lnIdx = 0 To lnLen - 1
                 'Look for an escape char '\' followed by 2 hexadecimal digits
-                If lnIdx + 3 < lnLen AndAlso cmd(lnIdx) = "\"c And (cmd(lnIdx + 1) = "x"c Or cmd(lnIdx + 1) = "X"c) And isHexDigit(cmd(lnIdx + 2)) And isHexDigit(cmd(lnIdx + 3)) Then
+                If lnIdx + 3 < lnLen AndAlso cmd(lnIdx) = "\"c AndAlso (cmd(lnIdx + 1) = "x"c Or cmd(lnIdx + 1) = "X"c) AndAlso isHexDigit(cmd(lnIdx + 2)) AndAlso isHexDigit(cmd(lnIdx + 3)) Then
                     lnIdx += 3
                 End If
                 lnByteCnt += 1
@@ -380,7 +382,6 @@ MyCatch:
             Else
                 CommStatus = COMM_BUSY
 
-                msTxMsg = sCommand
                 byCmd = parseCommand(sCommand)
                 barraypos = byCmd.Length
                 If nowrapper = True Then
@@ -414,6 +415,11 @@ MyCatch:
                     byMsg(UBound(byMsg) - 1) = byCRC(0)
                     byMsg(UBound(byMsg)) = byCRC(1)
                 End If
+                ' CommResponse reads msTxMsg as the frame sent, as CommTxS and CommTxB set it.
+                msTxMsg = ""
+                For Count = 0 To UBound(byMsg)
+                    msTxMsg &= Convert.ToChar(byMsg(Count))
+                Next Count
 
                 'dump string for debug
                 For Count = 0 To byMsg.Length - 3
@@ -467,7 +473,7 @@ MyCatch:
     End Function
 
     Public Function toBytes(ByVal chrs() As Char) As Byte()
-        Dim val(chrs.Length) As Byte
+        Dim val(chrs.Length - 1) As Byte
         Dim idx As Integer
         For idx = 0 To chrs.Length - 1
             val(idx) = Convert.ToByte(chrs(idx))
@@ -613,6 +619,8 @@ MyCatch:
                 If sPendingCmd <> "" Then
                     sMsg = sPendingCmd
                     sPendingCmd = ""
+                    ' the link is free again for the pending command
+                    gbCommActive = False
                     CommTxS(sMsg)
                 End If
             End If

@@ -61,6 +61,7 @@ Friend Module modCommData
 		Dim szData As String
         Dim szDataArray() As String
 		Dim i As Short
+        Dim nTries As Integer
 		
 		Try
 			szData = Nothing
@@ -69,13 +70,15 @@ Friend Module modCommData
 				Dim CommTxBMsg(0) As Byte
                 CommTxBMsg(0) = Asc("W")
                 ' Comparing a String to Nothing is also true for an empty string, so empty replies
-                ' are retried too; these loops have no retry limit.
+                ' are retried too, up to three tries in all; then the read fails.
                 szData = CommTxB(CommTxBMsg)
                 ' If we get a null string, that means we didn't get a response.                
                 ' Slow down a little and try again...
-                While szData = Nothing
+                nTries = 1
+                While szData = Nothing And nTries < 3
                     System.Threading.Thread.Sleep(10)
                     szData = CommTxB(CommTxBMsg)
+                    nTries += 1
                 End While
 
 				If Len(szData) > 5 Then
@@ -84,52 +87,57 @@ Friend Module modCommData
                     ' thickness, frequency. Channel 1 uses fields 1 to 3.
                     szData = szData.Substring(4, szData.Length - 6)
                     szDataArray = szData.Split(" "c)
+					' The monitor's numbers have a point for the decimal separator, whatever the
+					' machine's number format.
 					For i = 0 To NumChans - 1
-						CommData.ChRate(i) = szDataArray(3 * i + 1)
+						CommData.ChRate(i) = Double.Parse(szDataArray(3 * i + 1), CultureInfo.InvariantCulture)
                         ' FreqDisp2 picks the thickness scale. With 0 the value is divided by
                         ' 1000, so 1234 becomes 1.234. With 1 it is divided by 100. With 3 it is
                         ' multiplied by the active film's density and 10. Any other value keeps
                         ' the previous reading.
                         Select Case CommSys1.FreqDisp2
                             Case Is = 0
-                                CommData.ChThick(i) = szDataArray(3 * i + 2) / 1000.0
+                                CommData.ChThick(i) = Double.Parse(szDataArray(3 * i + 2), CultureInfo.InvariantCulture) / 1000.0
                             Case Is = 1
-                                CommData.ChThick(i) = szDataArray(3 * i + 2) / 100.0
+                                CommData.ChThick(i) = Double.Parse(szDataArray(3 * i + 2), CultureInfo.InvariantCulture) / 100.0
                             Case Is = 3
-                                CommData.ChThick(i) = modCommFilm.CommFilm(ActiveFilm).Density * szDataArray(3 * i + 2) * 10
+                                CommData.ChThick(i) = modCommFilm.CommFilm(ActiveFilm).Density * Double.Parse(szDataArray(3 * i + 2), CultureInfo.InvariantCulture) * 10
                         End Select
-                        CommData.ChFreq(i) = szDataArray(3 * i + 3)
+                        CommData.ChFreq(i) = Double.Parse(szDataArray(3 * i + 3), CultureInfo.InvariantCulture)
                     Next i
 
 					' parse the average rate and thickness
 					CommTxBMsg(0) = Asc("M")
                     szData = CommTxB(CommTxBMsg)
-                    While szData = Nothing
+                    nTries = 1
+                    While szData = Nothing And nTries < 3
                         System.Threading.Thread.Sleep(10)
                         szData = CommTxB(CommTxBMsg)
+                        nTries += 1
                     End While
                     If szData.Length > 5 Then
-                        ' Drops three leading and two trailing characters; the rest converts to
-                        ' Double under the current culture.
-                        CommData.AvgRate = szData.Substring(3, szData.Length - 5).Trim
+                        ' Drops three leading and two trailing characters; the rest is the number.
+                        CommData.AvgRate = Double.Parse(szData.Substring(3, szData.Length - 5).Trim, CultureInfo.InvariantCulture)
                     End If
 
 					CommTxBMsg(0) = Asc("O")
                     szData = CommTxB(CommTxBMsg)
-                    While szData = Nothing
+                    nTries = 1
+                    While szData = Nothing And nTries < 3
                         System.Threading.Thread.Sleep(10)
                         szData = CommTxB(CommTxBMsg)
+                        nTries += 1
                     End While
                     If szData.Length > 5 Then
                         ' The average uses other factors than the channels: 0 as read, 1 times 10,
                         ' 3 density times 10000. With density 2 and a reply of 0.5, 3 gives 10000.
                         Select Case CommSys1.FreqDisp2
                             Case Is = 0
-                                CommData.AvgThick = szData.Substring(3, szData.Length - 5).Trim
+                                CommData.AvgThick = Double.Parse(szData.Substring(3, szData.Length - 5).Trim, CultureInfo.InvariantCulture)
                             Case Is = 1
-                                CommData.AvgThick = szData.Substring(3, szData.Length - 5).Trim * 10
+                                CommData.AvgThick = Double.Parse(szData.Substring(3, szData.Length - 5).Trim, CultureInfo.InvariantCulture) * 10
                             Case Is = 3
-                                CommData.AvgThick = modCommFilm.CommFilm(ActiveFilm).Density * szData.Substring(3, szData.Length - 5).Trim * 10 * 1000
+                                CommData.AvgThick = modCommFilm.CommFilm(ActiveFilm).Density * Double.Parse(szData.Substring(3, szData.Length - 5).Trim, CultureInfo.InvariantCulture) * 10 * 1000
                         End Select
                     End If
 
@@ -200,7 +208,7 @@ Friend Module modCommData
 
 
                 CommTxBMsg(0) = Asc("O")
-                CommData.AvgThick = toDouble(CommTxB(CommTxBMsg)) + nDeltaValue
+                CommData.AvgThick = toDouble(CommTxB(CommTxBMsg)) - nDeltaValue
 
                 CommData.TimeStamp = (Now - frmMain.RunStartTime).TotalSeconds
             End If

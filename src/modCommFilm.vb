@@ -123,8 +123,9 @@ Module modCommFilm
 		If tempstr = "" Then
 			tempstr = "0"
 		End If
-        ' Implicit conversion under the current culture; only an empty result was replaced by "0".
-        toDouble = tempstr
+        ' The text has a point for the decimal separator, whatever the machine's number format;
+        ' only an empty result was replaced by "0".
+        toDouble = Double.Parse(tempstr, CultureInfo.InvariantCulture)
 	End Function
 	
 	Public Function Set160Film(ByRef nFilm As Short) As Short
@@ -154,14 +155,14 @@ Module modCommFilm
 
 			' Now create message with film info
 			szDataString = FilmName & " "
-			' String.Format follows the current culture, so the decimal separator comes from the
-			' machine. Density 2.7 is sent as 2.70.
-			szDataString = szDataString & String.Format("{0:F2}", .Density) & " "
-			szDataString = szDataString & String.Format("{0:F0}", .Tooling) & " "
-			szDataString = szDataString & String.Format("{0:F2}", .ZFactor) & " "
-			szDataString = szDataString & String.Format("{0:F3}", .Thick) & " "
-            szDataString = szDataString & String.Format("{0:F3}", .ThickSP) & " "
-			szDataString = szDataString & .TimeSP & " "
+			' Numbers go with a point for the decimal separator, as the monitor reads them. Density
+			' 2.7 is sent as 2.70.
+			szDataString = szDataString & String.Format(CultureInfo.InvariantCulture, "{0:F2}", .Density) & " "
+			szDataString = szDataString & String.Format(CultureInfo.InvariantCulture, "{0:F0}", .Tooling) & " "
+			szDataString = szDataString & String.Format(CultureInfo.InvariantCulture, "{0:F2}", .ZFactor) & " "
+			szDataString = szDataString & String.Format(CultureInfo.InvariantCulture, "{0:F3}", .Thick) & " "
+            szDataString = szDataString & String.Format(CultureInfo.InvariantCulture, "{0:F3}", .ThickSP) & " "
+			szDataString = szDataString & .TimeSP.ToString(CultureInfo.InvariantCulture) & " "
 			szDataString = szDataString & CStr(.SensAvg)
 
 		End With

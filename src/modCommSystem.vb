@@ -70,19 +70,20 @@ Module modCommSystem
                     ' five settings, then six tooling values.
                     szDataArray = szData.Substring(3, szData.Length - 5).Trim.Split(" "c)
 					With CommSys1
-                        ' Fields convert to Double implicitly; a non-numeric field throws.
-                        .TimeBase = szDataArray(0)
-                        .SimMode = szDataArray(1)
-                        .FreqDisp2 = szDataArray(2)
-                        .RateRes = szDataArray(3)
-                        .RateFilt = szDataArray(4)
+                        ' Fields are read with a point for the decimal separator, as the monitor
+                        ' sends them; a non-numeric field throws.
+                        .TimeBase = Double.Parse(szDataArray(0), CultureInfo.InvariantCulture)
+                        .SimMode = Double.Parse(szDataArray(1), CultureInfo.InvariantCulture)
+                        .FreqDisp2 = Double.Parse(szDataArray(2), CultureInfo.InvariantCulture)
+                        .RateRes = Double.Parse(szDataArray(3), CultureInfo.InvariantCulture)
+                        .RateFilt = Double.Parse(szDataArray(4), CultureInfo.InvariantCulture)
 
-                        .XTool(0) = szDataArray(5)
-                        .XTool(1) = szDataArray(6)
-                        .XTool(2) = szDataArray(7)
-                        .XTool(3) = szDataArray(8)
-                        .XTool(4) = szDataArray(9)
-                        .XTool(5) = szDataArray(10)
+                        .XTool(0) = Double.Parse(szDataArray(5), CultureInfo.InvariantCulture)
+                        .XTool(1) = Double.Parse(szDataArray(6), CultureInfo.InvariantCulture)
+                        .XTool(2) = Double.Parse(szDataArray(7), CultureInfo.InvariantCulture)
+                        .XTool(3) = Double.Parse(szDataArray(8), CultureInfo.InvariantCulture)
+                        .XTool(4) = Double.Parse(szDataArray(9), CultureInfo.InvariantCulture)
+                        .XTool(5) = Double.Parse(szDataArray(10), CultureInfo.InvariantCulture)
 					End With
 				End If
 			Else
@@ -99,18 +100,17 @@ Module modCommSystem
             szData = CommTxB(CommTxMsg)
             szData = szData.Replace("  ", " ")
 
-			If CommStatus = 0 Then
-                ' This part has no empty check; a reply shorter than five characters makes
-                ' Substring throw, and nothing here catches it.
+			' A reply of five characters or fewer holds no data, and the read fails.
+			If CommStatus = 0 And Len(szData) > 5 Then
                 szDataArray = szData.Substring(3, szData.Length - 5).Trim.Split(" "c)
 				With CommSys2
-                    .FMin = szDataArray(0)
-                    .FMax = szDataArray(1)
-					.RMin = szDataArray(2)
-                    .RMax = szDataArray(3)
-                    .TMin = szDataArray(4)
-                    .TMax = szDataArray(5)
-                    .EtchMode = szDataArray(6)
+                    .FMin = Double.Parse(szDataArray(0), CultureInfo.InvariantCulture)
+                    .FMax = Double.Parse(szDataArray(1), CultureInfo.InvariantCulture)
+					.RMin = Double.Parse(szDataArray(2), CultureInfo.InvariantCulture)
+                    .RMax = Double.Parse(szDataArray(3), CultureInfo.InvariantCulture)
+                    .TMin = Double.Parse(szDataArray(4), CultureInfo.InvariantCulture)
+                    .TMax = Double.Parse(szDataArray(5), CultureInfo.InvariantCulture)
+                    .EtchMode = Double.Parse(szDataArray(6), CultureInfo.InvariantCulture)
 				End With
 			Else
 				Get160System = -1
@@ -138,18 +138,19 @@ Module modCommSystem
 		Dim szData As String
         Dim szComm As String
 		
-		' Values are joined with a trailing space and converted to text under the current culture.
-		szComm = CommSys1.TimeBase & " "
-		szComm = szComm & CommSys1.SimMode & " "
-		szComm = szComm & CommSys1.FreqDisp2 & " "
-		szComm = szComm & CommSys1.RateRes & " "
-		szComm = szComm & CommSys1.RateFilt & " "
-        szComm = szComm & CommSys1.XTool(0) & " "
-        szComm = szComm & CommSys1.XTool(1) & " "
-        szComm = szComm & CommSys1.XTool(2) & " "
-        szComm = szComm & CommSys1.XTool(3) & " "
-        szComm = szComm & CommSys1.XTool(4) & " "
-        szComm = szComm & CommSys1.XTool(5) & " "
+		' Values are joined with a trailing space, in text with a point for the decimal separator as
+		' the monitor reads it.
+		szComm = CommSys1.TimeBase.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys1.SimMode.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys1.FreqDisp2.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys1.RateRes.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys1.RateFilt.ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys1.XTool(0).ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys1.XTool(1).ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys1.XTool(2).ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys1.XTool(3).ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys1.XTool(4).ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys1.XTool(5).ToString(CultureInfo.InvariantCulture) & " "
 
         Dim CommTxMsg() As Byte = modComm.makeMsgCS("B", szComm)
         szData = CommTxB(CommTxMsg)
@@ -159,13 +160,13 @@ Module modCommSystem
             Exit Function
         End If
 		
-		szComm = CommSys2.FMin & " "
-		szComm = szComm & CommSys2.FMax & " "
-        szComm = szComm & CommSys2.RMin & " "
-        szComm = szComm & CommSys2.RMax & " "
-		szComm = szComm & CommSys2.TMin & " "
-		szComm = szComm & CommSys2.TMax & " "
-		szComm = szComm & CommSys2.EtchMode & " "
+		szComm = CommSys2.FMin.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys2.FMax.ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys2.RMin.ToString(CultureInfo.InvariantCulture) & " "
+        szComm = szComm & CommSys2.RMax.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys2.TMin.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys2.TMax.ToString(CultureInfo.InvariantCulture) & " "
+		szComm = szComm & CommSys2.EtchMode.ToString(CultureInfo.InvariantCulture) & " "
 		
         CommTxMsg = modComm.makeMsgCS("C", szComm)
         szData = CommTxB(CommTxMsg)

@@ -73,7 +73,7 @@ Module modUSB
     'Returns a null-terminated ASCII string containing the chip subtype part number
     '[in] cyHandle - Handle of the device.
     '[out] lpPartNum - Pointer to a string.
-    Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumbe" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
+    Private Declare Function SI64_GetPartNumber Lib "SiUSBXp64.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As Long, ByRef lpPartNum As Byte) As Short
 
 
     ' Sets the timeouts for the specified Si USB device.
@@ -89,38 +89,40 @@ Module modUSB
     '//Public Declarations of Silicon Labs USB API functions
 
     '// Open the specified Si USB device.
+    ' The 64-bit library's device handle is pointer-sized, so it is held in a Long here and by the
+    ' callers.
 
-    Private Declare Function SI64_Open Lib "SiUSBXp64.dll" Alias "SI_Open" (ByVal dwDevice As Integer, ByRef cyHandle As Integer) As Short
+    Private Declare Function SI64_Open Lib "SiUSBXp64.dll" Alias "SI_Open" (ByVal dwDevice As Integer, ByRef cyHandle As Long) As Short
 
     '// Close the specified Si USB device.
 
-    Private Declare Function SI64_Close Lib "SiUSBXp64.dll" Alias "SI_Close" (ByVal cyHandle As Integer) As Short
+    Private Declare Function SI64_Close Lib "SiUSBXp64.dll" Alias "SI_Close" (ByVal cyHandle As Long) As Short
 
     '// Sets the Baud Rate (300, 1200, 2400, ... 128000).
-    Private Declare Function SI64_SetBaudRate Lib "SiUSBXp64.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As Integer, ByVal dwBaudRate As Integer) As Short
+    Private Declare Function SI64_SetBaudRate Lib "SiUSBXp64.dll" Alias "SI_SetBaudRate" (ByVal cyHandle As Long, ByVal dwBaudRate As Integer) As Short
 
     '// Sets the Line Control for the serial port
-    Private Declare Function SI64_SetLineControl Lib "SiUSBXp64.dll" Alias "SI_SetLineControl" (ByVal cyHandle As Integer, ByVal wLineControl As Short) As Short
+    Private Declare Function SI64_SetLineControl Lib "SiUSBXp64.dll" Alias "SI_SetLineControl" (ByVal cyHandle As Long, ByVal wLineControl As Short) As Short
 
     '// Set the flow control for the serial port.
-    Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
+    Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Long, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
 
     '// Retrieves the modem control lmlStatus of the device.
-    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemmlStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Long, ByRef lpModemmlStatus As Byte) As Short
     '// Reads data from the Si device.
-    Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
+    Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As Long, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
 
     ''' <summary>
     ''' Public, so callers can reach the 64-bit export directly without the bitness check in
     ''' SI_Write.
     ''' </summary>
-    Public Declare Function SI64_Write Lib "SiUSBXp64.dll" Alias "SI_Write" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
+    Public Declare Function SI64_Write Lib "SiUSBXp64.dll" Alias "SI_Write" (ByVal cyHandle As Long, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
 
     '// Flushes the Device TX and/or RX buffer(s)
-    Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
+    Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Long, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
 
     '// Determines the number of bytes in the receive queue.
-    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Long, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
 
     '// Returns the number of devices connected to the host.
     Private Declare Function SI32_GetNumDevices Lib "SiUSBXp32.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
@@ -135,7 +137,7 @@ Module modUSB
     'Returns a null-terminated ASCII string containing the chip subtype part number
     '[in] cyHandle - Handle of the device.
     '[out] lpPartNum - Pointer to a string.
-    Private Declare Function SI32_GetPartNumber Lib "SiUSBXp32.dll" Alias "SI_GetPartNumbe" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
+    Private Declare Function SI32_GetPartNumber Lib "SiUSBXp32.dll" Alias "SI_GetPartNumber" (ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
 
 
     ' Sets the timeouts for the specified Si USB device.
@@ -168,7 +170,7 @@ Module modUSB
     Private Declare Function SI32_SetFlowControl Lib "SiUSBXp32.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
 
     '// Retrieves the modem control lmlStatus of the device.
-    Private Declare Function SI32_GetModemmlStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemmlStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Private Declare Function SI32_GetModemmlStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
     '// Reads data from the Si device.
     Private Declare Function SI32_Read Lib "SiUSBXp32.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
 
@@ -204,7 +206,7 @@ Module modUSB
             SI_GetProductString = SI32_GetProductString(dwDeviceNum, lpvDeviceString, dwFlags)
         End If
     End Function
-    Public Function SI_GetPartNumber(ByVal cyHandle As Integer, ByRef lpPartNum As Byte) As Short
+    Public Function SI_GetPartNumber(ByVal cyHandle As Long, ByRef lpPartNum As Byte) As Short
         If System.Environment.Is64BitProcess Then
             SI_GetPartNumber = SI64_GetPartNumber(cyHandle, lpPartNum)
         Else
@@ -225,70 +227,70 @@ Module modUSB
             SI_GetTimeouts = SI32_GetTimeouts(lpdwReadTimeout, lpdwWriteTimeout)
         End If
     End Function
-    Public Function SI_Open(ByVal dwDevice As Integer, ByRef cyHandle As Integer) As Short
+    Public Function SI_Open(ByVal dwDevice As Integer, ByRef cyHandle As Long) As Short
         If System.Environment.Is64BitProcess Then
             SI_Open = SI64_Open(dwDevice, cyHandle)
         Else
             SI_Open = SI32_Open(dwDevice, cyHandle)
         End If
     End Function
-    Public Function SI_Close(ByVal cyHandle As Integer) As Short
+    Public Function SI_Close(ByVal cyHandle As Long) As Short
         If System.Environment.Is64BitProcess Then
             SI_Close = SI64_Close(cyHandle)
         Else
             SI_Close = SI32_Close(cyHandle)
         End If
     End Function
-    Public Function SI_SetBaudRate(ByVal cyHandle As Integer, ByVal dwBaudRate As Integer) As Short
+    Public Function SI_SetBaudRate(ByVal cyHandle As Long, ByVal dwBaudRate As Integer) As Short
         If System.Environment.Is64BitProcess Then
             SI_SetBaudRate = SI64_SetBaudRate(cyHandle, dwBaudRate)
         Else
             SI_SetBaudRate = SI32_SetBaudRate(cyHandle, dwBaudRate)
         End If
     End Function
-    Public Function SI_SetLineControl(ByVal cyHandle As Integer, ByVal wLineControl As Short) As Short
+    Public Function SI_SetLineControl(ByVal cyHandle As Long, ByVal wLineControl As Short) As Short
         If System.Environment.Is64BitProcess Then
             SI_SetLineControl = SI64_SetLineControl(cyHandle, wLineControl)
         Else
             SI_SetLineControl = SI32_SetLineControl(cyHandle, wLineControl)
         End If
     End Function
-    Public Function SI_SetFlowControl(ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
+    Public Function SI_SetFlowControl(ByVal cyHandle As Long, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
         If System.Environment.Is64BitProcess Then
             SI_SetFlowControl = SI64_SetFlowControl(cyHandle, lCTSMask, lRTSMask, lDTRMask, lDSRMask, lDCDMask, lXonXoff)
         Else
             SI_SetFlowControl = SI32_SetFlowControl(cyHandle, lCTSMask, lRTSMask, lDTRMask, lDSRMask, lDCDMask, lXonXoff)
         End If
     End Function
-    Public Function SI_GetModemmlStatus(ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    Public Function SI_GetModemmlStatus(ByVal cyHandle As Long, ByRef lpModemmlStatus As Byte) As Short
         If System.Environment.Is64BitProcess Then
             SI_GetModemmlStatus = SI64_GetModemmlStatus(cyHandle, lpModemmlStatus)
         Else
             SI_GetModemmlStatus = SI32_GetModemmlStatus(cyHandle, lpModemmlStatus)
         End If
     End Function
-    Public Function SI_Read(ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
+    Public Function SI_Read(ByVal cyHandle As Long, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
         If System.Environment.Is64BitProcess Then
             SI_Read = SI64_Read(cyHandle, lpBuffer, dwBytesToRead, lpdwBytesReturned, lpOverlapped)
         Else
             SI_Read = SI32_Read(cyHandle, lpBuffer, dwBytesToRead, lpdwBytesReturned, lpOverlapped)
         End If
     End Function
-    Public Function SI_Write(ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
+    Public Function SI_Write(ByVal cyHandle As Long, ByRef lpBuffer As Byte, ByVal dwBytesToWrite As Integer, ByRef lpdwBytesWritten As Integer, ByVal lpOverlapped As Integer) As Short
         If System.Environment.Is64BitProcess Then
             SI_Write = SI64_Write(cyHandle, lpBuffer, dwBytesToWrite, lpdwBytesWritten, lpOverlapped)
         Else
             SI_Write = SI32_Write(cyHandle, lpBuffer, dwBytesToWrite, lpdwBytesWritten, lpOverlapped)
         End If
     End Function
-    Public Function SI_FlushBuffers(ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
+    Public Function SI_FlushBuffers(ByVal cyHandle As Long, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
         If System.Environment.Is64BitProcess Then
             SI_FlushBuffers = SI64_FlushBuffers(cyHandle, lpFlushTx, lpFlushRx)
         Else
             SI_FlushBuffers = SI32_FlushBuffers(cyHandle, lpFlushTx, lpFlushRx)
         End If
     End Function
-    Public Function SI_CheckRXQueue(ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Public Function SI_CheckRXQueue(ByVal cyHandle As Long, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
         If System.Environment.Is64BitProcess Then
             SI_CheckRXQueue = SI64_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueuemlStatus)
         Else
@@ -336,7 +338,7 @@ Module modUSB
     End Function
 
 
-    Function USBOpen(ByVal DevNum As Integer, ByRef USBHandle As Integer) As Integer
+    Function USBOpen(ByVal DevNum As Integer, ByRef USBHandle As Long) As Integer
         ' Open USB Port and Set Baud Rate.
         USBHandle = 1
 
@@ -353,13 +355,13 @@ Module modUSB
         USBOpen = mlStatus
     End Function
 
-    Function USBClose(ByRef USBHandle As Integer) As Integer
+    Function USBClose(ByRef USBHandle As Long) As Integer
 
         USBClose = USBHandle
         USBClose = SI_Close(USBHandle)
     End Function
 
-    Function USBRx(ByVal USBHandle As Integer, ByRef sString As String) As Integer
+    Function USBRx(ByVal USBHandle As Long, ByRef sString As String) As Integer
         Dim dwNumBytesToRead As Integer
         Dim iCounter As Short, dwNumBytesRead As Integer
         Dim lpOverlapped As Integer
@@ -391,7 +393,7 @@ Module modUSB
 
     End Function
 
-    Function USBRxByte(ByVal USBHandle As Integer, ByRef ByData() As Byte) As Integer
+    Function USBRxByte(ByVal USBHandle As Long, ByRef ByData() As Byte) As Integer
 
         Dim iCounter As Short
         Dim dwNumBytesRead, dwNumBytesToRead As Integer
@@ -422,7 +424,7 @@ ErrorHandler:
 
     End Function
 
-    Function USBTx(ByVal USBHandle As Integer, ByVal sString As String) As Integer
+    Function USBTx(ByVal USBHandle As Long, ByVal sString As String) As Integer
         Dim dwNumBytesToWrite As Integer, dwNumBytesWritten As Integer
         Dim iCounter As Short
         Dim lpOverlapped As Integer
@@ -459,7 +461,7 @@ ErrorHandler:
     End Function
 
 
-    Public Function USBTxByte(ByVal USBHandle As Integer, ByRef byByte() As Byte) As Integer
+    Public Function USBTxByte(ByVal USBHandle As Long, ByRef byByte() As Byte) As Integer
         Dim dwNumBytesToWrite As Integer, dwNumBytesWritten As Integer
         Dim iCount As Short
         Dim lpOverlapped As Integer

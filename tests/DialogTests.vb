@@ -26,6 +26,29 @@ Public Class DialogTests
                End Sub)
         Ui.WaitFor(Function() Not dlg.Visible And main.RunMode = STOP_MODE, 10, "the dialog to close")
         Ui.WaitFor(Function() main.status.Text.StartsWith("Stopped"), 10, "readings")
+        ' a lost link ends the reading, and CommInit, as the update timer calls it, connects again
+        Dim result As Short = 0, again As Boolean = False
+        Dim done As New Threading.ManualResetEvent(False)
+        Ui.Post(Sub()
+                    net.Close()
+                    result = Read160Data()
+                    again = CommInit()
+                    done.Set()
+                End Sub)
+        Assert.True(done.WaitOne(30000), "Read160Data to return")
+        Assert.Equal(-1S, result)
+        Assert.True(again)
+        Ui.Run(Sub()
+                   ' a raw command and its reply
+                   Assert.Contains("MON", CommTx("@"))
+                   ' a command given while the link is busy is sent after the next one
+                   CommStatus = COMM_BUSY
+                   Assert.Null(CommTxS("U1"))
+                   ResetCommStatus()
+                   CommTxS("U?")
+                   Assert.Equal(1S, Shutter)
+                   Shutter = 0
+               End Sub)
     End Sub
 
     <Fact>
@@ -120,6 +143,24 @@ Public Class SystemDialogTests
                    Assert.Equal(150.0, CommSys1.XTool(0))
                    Assert.Equal(6.4, CommSys2.FMax)
                    Assert.Equal(1.0, CommSys1.FreqDisp2)
+                   ' where numbers are written with a decimal comma the monitor still gets points
+                   Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   Try
+                       dlg._spnSysParam_2.Value = 5.5D
+                       dlg.cmdSave.PerformClick()
+                       Assert.Equal("Save Accepted", dlg.status.Text)
+                       Assert.Equal(0S, Get160System())
+                       Assert.Equal(5.5, CommSys2.FMax)
+                       Assert.Equal(0.25, CommSys1.TimeBase)
+                       MainWindowTests.WriteFilm(9, "FILM 9  ", 2.7, 100, 1, 0.5)
+                       Assert.Equal(0S, Get160Film(9, 0))
+                       Assert.Equal(2.7, CommFilm(0).Density)
+                       Assert.Equal(0S, Read160Data())
+                       Assert.InRange(CommData.ChFreq(0), 5900000.0, 6000000.0)
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
                    dlg._spnXTool_1.Value = 100
                    dlg._spnSysParam_2.Value = 6
                    dlg.displayThick.Checked = True

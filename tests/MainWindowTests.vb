@@ -25,8 +25,6 @@ Public Class MainWindowTests
                        MySettings.Default.EAddress = "127.0.0.1"
                        MySettings.Default.EPort = Ui.SimPort
                        MySettings.Default.Save()
-                       ' a new process starts with a new link
-                       modComm.net = New Net.Sockets.TcpClient
                    End Sub)
             Ui.Post(Sub() MyProject.Forms.frmMain.Show())
             Ui.WaitFor(Function() MyProject.Forms.frmMain.RunMode = STOP_MODE AndAlso MyProject.Forms.frmMain.Text.Contains("Ver."), 30, "the main window on line")

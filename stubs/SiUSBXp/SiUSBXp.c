@@ -42,7 +42,7 @@ short SI_GetProductString(int device, char *text, int flags)
     return SI_SUCCESS;
 }
 
-short SI_Open(int device, int *handle)
+short SI_Open(int device, void **handle)
 {
     struct sockaddr_in address;
     const char *port = getenv("SQM160_PORT");
@@ -58,37 +58,37 @@ short SI_Open(int device, int *handle)
         sock = -1;
         return SI_DEVICE_NOT_FOUND;
     }
-    *handle = 1;
+    *handle = (void *)1;
     return SI_SUCCESS;
 }
 
-short SI_Close(int handle)
+short SI_Close(void *handle)
 {
-    if (handle != 1 || sock < 0) return SI_INVALID_HANDLE;
+    if (handle != (void *)1 || sock < 0) return SI_INVALID_HANDLE;
     close(sock);
     sock = -1;
     return SI_SUCCESS;
 }
 
-short SI_SetBaudRate(int handle, int baudRate)
+short SI_SetBaudRate(void *handle, int baudRate)
 {
-    return handle == 1 && sock >= 0 && baudRate > 0 ? SI_SUCCESS : SI_INVALID_HANDLE;
+    return handle == (void *)1 && sock >= 0 && baudRate > 0 ? SI_SUCCESS : SI_INVALID_HANDLE;
 }
 
 /* drops the bytes not yet read when flushRx is set */
-short SI_FlushBuffers(int handle, unsigned char *flushTx, unsigned char *flushRx)
+short SI_FlushBuffers(void *handle, unsigned char *flushTx, unsigned char *flushRx)
 {
     unsigned char scrap[256];
-    if (handle != 1 || sock < 0) return SI_INVALID_HANDLE;
+    if (handle != (void *)1 || sock < 0) return SI_INVALID_HANDLE;
     if (*flushRx)
         while (recv(sock, scrap, sizeof scrap, MSG_DONTWAIT) > 0) {
         }
     return SI_SUCCESS;
 }
 
-short SI_Write(int handle, unsigned char *buffer, int count, int *written, int overlapped)
+short SI_Write(void *handle, unsigned char *buffer, int count, int *written, int overlapped)
 {
-    if (handle != 1 || sock < 0) return SI_INVALID_HANDLE;
+    if (handle != (void *)1 || sock < 0) return SI_INVALID_HANDLE;
     *written = 0;
     while (*written < count) {
         ssize_t n = send(sock, buffer + *written, count - *written, 0);
@@ -99,10 +99,10 @@ short SI_Write(int handle, unsigned char *buffer, int count, int *written, int o
 }
 
 /* returns at once with the bytes that have arrived, none if nothing is ready */
-short SI_Read(int handle, unsigned char *buffer, int count, int *read, int overlapped)
+short SI_Read(void *handle, unsigned char *buffer, int count, int *read, int overlapped)
 {
     ssize_t n;
-    if (handle != 1 || sock < 0) return SI_INVALID_HANDLE;
+    if (handle != (void *)1 || sock < 0) return SI_INVALID_HANDLE;
     n = recv(sock, buffer, count, MSG_DONTWAIT);
     *read = n > 0 ? (int)n : 0;
     return n == 0 ? SI_READ_ERROR : SI_SUCCESS;
