@@ -1043,31 +1043,31 @@ Public Class FilmTerms
     End Function
 
     Private Function VerifyError(ByVal Fn As Integer, ByVal FP As Integer, ByVal BadVal As String) As Integer
-        Dim s_beepStr As String
-        s_beepStr = "Film #" & Fn & ": "
+        Dim sMsg As String
+        sMsg = "Film #" & Fn & ": "
         Select Case FP
             Case FILM_NAME
-                s_beepStr = s_beepStr & UCase$(film.FilmName)
+                sMsg = sMsg & UCase$(film.FilmName)
             Case FILM_DENSITY
-                s_beepStr = s_beepStr & "Valid Density values are .5 to 99.99" & Chr(13) & Chr(10) & "Density = " & material.Density
+                sMsg = sMsg & "Valid Density values are .5 to 99.99" & Chr(13) & Chr(10) & "Density = " & material.Density
             Case FILM_TOOLING
-                s_beepStr = s_beepStr & "Valid Tooling values are 10 to 399" & Chr(13) & Chr(10) & "Tooling = " & film.Tooling
+                sMsg = sMsg & "Valid Tooling values are 10 to 399" & Chr(13) & Chr(10) & "Tooling = " & film.Tooling
             Case FILM_ZFACTOR
-                s_beepStr = s_beepStr & "Valid ZFactor values are 0.1 to 9.99" & Chr(13) & Chr(10) & "ZFactor  = " & material.ZFactor
+                sMsg = sMsg & "Valid ZFactor values are 0.1 to 9.99" & Chr(13) & Chr(10) & "ZFactor  = " & material.ZFactor
             Case FILM_FINTHICK
-                s_beepStr = s_beepStr & "Valid Final Thickness values are 0 to 9999" & Chr(13) & Chr(10) & "Final Thickness = " & film.Thick
+                sMsg = sMsg & "Valid Final Thickness values are 0 to 9999" & Chr(13) & Chr(10) & "Final Thickness = " & film.Thick
             Case FILM_THICKSET
-                s_beepStr = s_beepStr & "Valid Thickness Setpoint values are 0 to 9999" & Chr(13) & Chr(10) & "Thickness Setpoint = " & film.ThickSP
+                sMsg = sMsg & "Valid Thickness Setpoint values are 0 to 9999" & Chr(13) & Chr(10) & "Thickness Setpoint = " & film.ThickSP
             Case FILM_TIMESP
-                s_beepStr = s_beepStr & "Time Setpoint = " & film.TimeSP
+                sMsg = sMsg & "Time Setpoint = " & film.TimeSP
             Case FILM_SENSAVG
-                s_beepStr = s_beepStr & "Sensor Average = " & CType(film.SensAvg, Integer)
+                sMsg = sMsg & "Sensor Average = " & CType(film.SensAvg, Integer)
         End Select
-        s_beepStr = s_beepStr & " did not download."
+        sMsg = sMsg & " did not download."
 
-        s_beepStr = s_beepStr & vbCrLf & vbCrLf & "Select Cancel to skip remaining download error checks."
+        sMsg = sMsg & vbCrLf & vbCrLf & "Select Cancel to skip remaining download error checks."
         ' Returns the MsgBox result; callers test it against vbCancel.
-        VerifyError = MsgBox(s_beepStr, MsgBoxStyle.OkCancel + _
+        VerifyError = MsgBox(sMsg, MsgBoxStyle.OkCancel + _
                                         MsgBoxStyle.Information)
     End Function
 

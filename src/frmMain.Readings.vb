@@ -122,22 +122,22 @@ Partial Friend Class frmMain
 
         If nResult <> 0 Then Exit Sub
 
-        ' Timer counts seconds since midnight, so when it wraps, g is moved back a day to keep the
-        ' elapsed time positive. For example, g = 86399.5 and Timer = 0.3 give g = -0.5 and 0.8 s
-        ' elapsed.
-        If g > DateAndTime.Timer Then g -= 86400
+        ' Timer counts seconds since midnight, so when it wraps, mdLastReadTime is moved back a day
+        ' to keep the elapsed time positive. For example, mdLastReadTime = 86399.5 and Timer = 0.3
+        ' give mdLastReadTime = -0.5 and 0.8 s elapsed.
+        If mdLastReadTime > DateAndTime.Timer Then mdLastReadTime -= 86400
 
         ' The poll interval follows the time between reads: a quarter of it, or 250 ms once that
         ' time exceeds one second. For example, 600 ms between reads gives a 150 ms interval.
-        If Int((DateAndTime.Timer - g) * 1000) > 1000 Then
+        If Int((DateAndTime.Timer - mdLastReadTime) * 1000) > 1000 Then
             tmrUpdate.Interval = 250
         Else
-            tmrUpdate.Interval = Int((DateAndTime.Timer - g) * 1000) \ 4
+            tmrUpdate.Interval = Int((DateAndTime.Timer - mdLastReadTime) * 1000) \ 4
         End If
 
-        ' g has to be stored after the interval is computed, because the computation uses the
-        ' previous read time.
-        g = DateAndTime.Timer
+        ' mdLastReadTime has to be stored after the interval is computed, because the computation
+        ' uses the previous read time.
+        mdLastReadTime = DateAndTime.Timer
 
         AvgData(0, Sample) = Math.Round(CommData.TimeStamp, 3)
         ChData(0, Sample) = AvgData(0, Sample)
@@ -199,7 +199,7 @@ Partial Friend Class frmMain
     ''' Turns milliseconds into h:mm:ss without wrapping the hours at 24. For example, 3725000 gives
     ''' "1:02:05".
     ''' </summary>
-    Private Function toShortDateString(ByVal val As Long) As String
+    Private Function toElapsedString(ByVal val As Long) As String
         Dim s As String
         Dim hours As Integer = CInt(Math.Floor(val / 3600000))
         Dim minutes As Integer = CInt(Math.Floor(val / 60000)) Mod 60
@@ -275,7 +275,7 @@ Partial Friend Class frmMain
 
         TxtData(9).Text = ThkString(CommFilm(ActiveFilm).Thick)
         ' RunStartTime is set when a run starts, so the elapsed time is shown while one goes
-        If RunMode = RUN_MODE Then TxtData(10).Text = toShortDateString(CLng(CommData.TimeStamp * 1000))
+        If RunMode = RUN_MODE Then TxtData(10).Text = toElapsedString(CLng(CommData.TimeStamp * 1000))
 
         ' The final thickness is in kA; the average is brought back to kA from the unit that
         ' Read160Data scaled it to.
@@ -288,7 +288,7 @@ Partial Friend Class frmMain
                 dAvgKA = CommData.AvgThick
         End Select
         If CommData.AvgRate > 0 And dAvgKA < CommFilm(ActiveFilm).Thick Then
-            TxtData(11).Text = toShortDateString(CLng((CommFilm(ActiveFilm).Thick - dAvgKA) * 1000 / CommData.AvgRate * 1000))
+            TxtData(11).Text = toElapsedString(CLng((CommFilm(ActiveFilm).Thick - dAvgKA) * 1000 / CommData.AvgRate * 1000))
         Else
             TxtData(11).Text = "--:--:--"
         End If

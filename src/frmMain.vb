@@ -87,7 +87,7 @@ Partial Friend Class frmMain
     Private mbGraphUpdating As Boolean
     Private mdLastGraphReading As Double
     ' Timer value at the previous ReadSQM, which paces the update timer
-    Private g As Double
+    Private mdLastReadTime As Double
     Private mbRequestMode As Boolean
     Private mbRequestZero As Boolean
     Private mbRequestShutter As Boolean

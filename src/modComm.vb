@@ -544,8 +544,8 @@ MyCatch:
     Public Function CommTxS(ByVal sCommand As String) As String
         Static sPendingCmd As String
         Dim Count As Integer
-        Dim byMsg2(1) As Byte
-        Dim byMsg3() As Byte
+        Dim byChk(1) As Byte
+        Dim byMsg() As Byte
         Dim t As DateTime
         Dim sMsg As String
         Dim asCmd() As Char
@@ -562,7 +562,7 @@ MyCatch:
             gbCommActive = True
             CommTxS = Nothing
 
-            ReDim byMsg2(1)
+            ReDim byChk(1)
             If CommStatus = COMM_BUSY Then
                 'Store the command to be transmitted upon return to COMM_OK
                 sPendingCmd = sCommand
@@ -575,17 +575,17 @@ MyCatch:
                 ' CommResponse reads msTxMsg while CommRx runs, so it must be set before the reply
                 ' is awaited.
                 msTxMsg = "!" & sMsg & CalcChkSumString(sMsg)
-                ReDim byMsg3(sCommand.Length + 3)
-                byMsg3(0) = Convert.ToByte("!"c)
-                byMsg3(1) = sCommand.Length + 34
+                ReDim byMsg(sCommand.Length + 3)
+                byMsg(0) = Convert.ToByte("!"c)
+                byMsg(1) = sCommand.Length + 34
                 asCmd = sCommand.ToCharArray()
                 For Count = 0 To sCommand.Length - 1
-                    byMsg3(Count + 2) = Convert.ToByte(asCmd(Count))
+                    byMsg(Count + 2) = Convert.ToByte(asCmd(Count))
                 Next
 
-                CalcChkSumByte(byMsg3, byMsg2)
-                byMsg3(byMsg3.Length - 2) = byMsg2(0)
-                byMsg3(byMsg3.Length - 1) = byMsg2(1)
+                CalcChkSumByte(byMsg, byChk)
+                byMsg(byMsg.Length - 2) = byChk(0)
+                byMsg(byMsg.Length - 1) = byChk(1)
 
                 sMsg = Convert.ToChar(sCommand.Length + 34) & sCommand
 
@@ -596,15 +596,15 @@ MyCatch:
                     Case 0
                         If port.IsOpen Then
                             port.ReadExisting()
-                            port.Write(byMsg3, 0, byMsg3.Length)
+                            port.Write(byMsg, 0, byMsg.Length)
                         End If
                     Case 1
-                        If modUSB.USBTxByte(glUSBHandle, byMsg3) Then
+                        If modUSB.USBTxByte(glUSBHandle, byMsg) Then
                             Call modUSB.USBClose(glUSBHandle)
                         End If
                     Case 2
                         If net.Connected Then
-                            netstream.Write(byMsg3, 0, byMsg3.Length)
+                            netstream.Write(byMsg, 0, byMsg.Length)
                         End If
                 End Select
 
@@ -624,7 +624,7 @@ MyCatch:
                     CommTxS(sMsg)
                 End If
             End If
-        Catch exFact As Exception
+        Catch ex As Exception
             CommTxS = ""
         End Try
 
@@ -638,8 +638,8 @@ MyCatch:
     ''' </summary>
     Public Function CommTxB(ByRef byCmd() As Byte) As String
         Dim Count As Integer
-        Dim byMsg2(1) As Byte
-        Dim byMsg3() As Byte
+        Dim byChk(1) As Byte
+        Dim byMsg() As Byte
         Dim t As DateTime
         Dim sMsg As String
         'This should have about a 95% duty cycle.  The time is used up waiting for response
@@ -654,7 +654,7 @@ MyCatch:
             gbCommActive = True
             CommTxB = Nothing
 
-            ReDim byMsg2(1)
+            ReDim byChk(1)
             If CommStatus = COMM_BUSY Then
                 CommTxB = Nothing
             Else
@@ -669,16 +669,16 @@ MyCatch:
                 ' Must be set before CommRx, because CommResponse matches replies to "@" and "W"
                 ' against it.
                 msTxMsg = "!" & sMsg & CalcChkSumString(sMsg)
-                ReDim byMsg3(byCmd.Length + 3)
-                byMsg3(0) = Convert.ToByte("!"c)
-                byMsg3(1) = byCmd.Length + 34
+                ReDim byMsg(byCmd.Length + 3)
+                byMsg(0) = Convert.ToByte("!"c)
+                byMsg(1) = byCmd.Length + 34
                 For Count = 0 To byCmd.Length - 1
-                    byMsg3(Count + 2) = byCmd(Count)
+                    byMsg(Count + 2) = byCmd(Count)
                 Next
 
-                CalcChkSumByte(byMsg3, byMsg2)
-                byMsg3(byMsg3.Length - 2) = byMsg2(0)
-                byMsg3(byMsg3.Length - 1) = byMsg2(1)
+                CalcChkSumByte(byMsg, byChk)
+                byMsg(byMsg.Length - 2) = byChk(0)
+                byMsg(byMsg.Length - 1) = byChk(1)
 
                 'erase buffers for reception
                 msRcvMsg = ""
@@ -687,15 +687,15 @@ MyCatch:
                     Case 0
                         If port.IsOpen Then
                             port.ReadExisting()
-                            port.Write(byMsg3, 0, byMsg3.Length)
+                            port.Write(byMsg, 0, byMsg.Length)
                         End If
                     Case 1
-                        If modUSB.USBTxByte(glUSBHandle, byMsg3) Then
+                        If modUSB.USBTxByte(glUSBHandle, byMsg) Then
                             Call modUSB.USBClose(glUSBHandle)
                         End If
                     Case 2
                         If net.Connected Then
-                            netstream.Write(byMsg3, 0, byMsg3.Length)
+                            netstream.Write(byMsg, 0, byMsg.Length)
                         End If
                 End Select
 
@@ -707,7 +707,7 @@ MyCatch:
                 sMsg = CommRx()
                 CommTxB = sMsg
             End If
-        Catch exFact As Exception
+        Catch ex As Exception
             CommTxB = ""
         End Try
 

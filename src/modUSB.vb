@@ -107,8 +107,8 @@ Module modUSB
     '// Set the flow control for the serial port.
     Private Declare Function SI64_SetFlowControl Lib "SiUSBXp64.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Long, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
 
-    '// Retrieves the modem control lmlStatus of the device.
-    Private Declare Function SI64_GetModemmlStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Long, ByRef lpModemmlStatus As Byte) As Short
+    '// Retrieves the modem control status of the device.
+    Private Declare Function SI64_GetModemStatus Lib "SiUSBXp64.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Long, ByRef lpModemStatus As Byte) As Short
     '// Reads data from the Si device.
     Private Declare Function SI64_Read Lib "SiUSBXp64.dll" Alias "SI_Read" (ByVal cyHandle As Long, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
 
@@ -122,7 +122,7 @@ Module modUSB
     Private Declare Function SI64_FlushBuffers Lib "SiUSBXp64.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Long, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
 
     '// Determines the number of bytes in the receive queue.
-    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Long, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Private Declare Function SI64_CheckRXQueue Lib "SiUSBXp64.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Long, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueueStatus As Integer) As Short
 
     '// Returns the number of devices connected to the host.
     Private Declare Function SI32_GetNumDevices Lib "SiUSBXp32.dll" Alias "SI_GetNumDevices" (ByRef lpwdNumDevices As Integer) As Short
@@ -169,8 +169,8 @@ Module modUSB
     '// Set the flow control for the serial port.
     Private Declare Function SI32_SetFlowControl Lib "SiUSBXp32.dll" Alias "SI_SetFlowControl" (ByVal cyHandle As Integer, ByVal lCTSMask As Byte, ByVal lRTSMask As Byte, ByVal lDTRMask As Byte, ByVal lDSRMask As Byte, ByVal lDCDMask As Byte, ByVal lXonXoff As Byte) As Short
 
-    '// Retrieves the modem control lmlStatus of the device.
-    Private Declare Function SI32_GetModemmlStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemmlStatus As Byte) As Short
+    '// Retrieves the modem control status of the device.
+    Private Declare Function SI32_GetModemStatus Lib "SiUSBXp32.dll" Alias "SI_GetModemStatus" (ByVal cyHandle As Integer, ByRef lpModemStatus As Byte) As Short
     '// Reads data from the Si device.
     Private Declare Function SI32_Read Lib "SiUSBXp32.dll" Alias "SI_Read" (ByVal cyHandle As Integer, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
 
@@ -184,7 +184,7 @@ Module modUSB
     Private Declare Function SI32_FlushBuffers Lib "SiUSBXp32.dll" Alias "SI_FlushBuffers" (ByVal cyHandle As Integer, ByRef lpFlushTx As Byte, ByRef lpFlushRx As Byte) As Short
 
     '// Determines the number of bytes in the receive queue.
-    Private Declare Function SI32_CheckRXQueue Lib "SiUSBXp32.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Private Declare Function SI32_CheckRXQueue Lib "SiUSBXp32.dll" Alias "SI_CheckRXQueue" (ByVal cyHandle As Integer, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueueStatus As Integer) As Short
 
     '*******************************************************************************************************
     'Public Functions of USB API functions to handle both x64 and x32
@@ -262,11 +262,11 @@ Module modUSB
             SI_SetFlowControl = SI32_SetFlowControl(cyHandle, lCTSMask, lRTSMask, lDTRMask, lDSRMask, lDCDMask, lXonXoff)
         End If
     End Function
-    Public Function SI_GetModemmlStatus(ByVal cyHandle As Long, ByRef lpModemmlStatus As Byte) As Short
+    Public Function SI_GetModemStatus(ByVal cyHandle As Long, ByRef lpModemStatus As Byte) As Short
         If System.Environment.Is64BitProcess Then
-            SI_GetModemmlStatus = SI64_GetModemmlStatus(cyHandle, lpModemmlStatus)
+            SI_GetModemStatus = SI64_GetModemStatus(cyHandle, lpModemStatus)
         Else
-            SI_GetModemmlStatus = SI32_GetModemmlStatus(cyHandle, lpModemmlStatus)
+            SI_GetModemStatus = SI32_GetModemStatus(cyHandle, lpModemStatus)
         End If
     End Function
     Public Function SI_Read(ByVal cyHandle As Long, ByRef lpBuffer As Byte, ByVal dwBytesToRead As Integer, ByRef lpdwBytesReturned As Integer, ByVal lpOverlapped As Integer) As Short
@@ -290,11 +290,11 @@ Module modUSB
             SI_FlushBuffers = SI32_FlushBuffers(cyHandle, lpFlushTx, lpFlushRx)
         End If
     End Function
-    Public Function SI_CheckRXQueue(ByVal cyHandle As Long, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueuemlStatus As Integer) As Short
+    Public Function SI_CheckRXQueue(ByVal cyHandle As Long, ByRef lpdwNumBytesInQueue As Integer, ByRef lpdwQueueStatus As Integer) As Short
         If System.Environment.Is64BitProcess Then
-            SI_CheckRXQueue = SI64_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueuemlStatus)
+            SI_CheckRXQueue = SI64_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueueStatus)
         Else
-            SI_CheckRXQueue = SI32_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueuemlStatus)
+            SI_CheckRXQueue = SI32_CheckRXQueue(cyHandle, lpdwNumBytesInQueue, lpdwQueueStatus)
         End If
     End Function
 
