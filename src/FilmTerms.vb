@@ -1335,7 +1335,7 @@ Public Class FilmTerms
     Private Sub txtParam_2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtParam_2.Leave
         Dim newValue As Double
         newValue = toDouble(txtParam_2.Text)
-        If (0.5 <= newValue) And (newValue <= 99.99) Then
+        If (MINDENSITY <= newValue) And (newValue <= DENS_MAX) Then
             Dim item As Integer = dbcMaterial.SelectedIndex
             ' Density belongs to the selected material, so every film using it changes. The film's
             ' own Density field is left as it is, and holds the value only when its material is
@@ -1356,7 +1356,7 @@ Public Class FilmTerms
     Private Sub txtParam_4_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtParam_4.Leave
         Dim newValue As Double
         newValue = toDouble(txtParam_4.Text)
-        If (0.1 <= newValue) And (newValue <= 9.99) Then
+        If (ZFAC_MIN <= newValue) And (newValue <= ZFAC_MAX) Then
             Dim item As Integer = dbcMaterial.SelectedIndex
             If item < 0 Then
                 films(filmRow).ZFactor = newValue

@@ -17,29 +17,30 @@ Partial Class frmMain
                 Me.SetTopLevel(True)
                 ' Graph is set before Refresh so the repaint shows that graph before it is
                 ' captured.
-                Graph = 0
+                Graph = ACTIVITY_GRID
                 Me.Refresh()
                 screenImageActivity = CaptureScreen()
-                Graph = 1
+                Graph = AVG_RATE_GRAPH
                 Me.Refresh()
                 screenImageAvgRate = CaptureScreen()
 
-                Graph = 2
+                Graph = CHAN_RATE_GRAPH
                 Me.Refresh()
                 screenImageChanRate = CaptureScreen()
 
-                Graph = 3
+                Graph = AVG_THK_GRAPH
                 Me.Refresh()
                 screenImageAvgThick = CaptureScreen()
 
-                Graph = 4
+                Graph = CHAN_THK_GRAPH
                 Me.Refresh()
                 screenImageChanThick = CaptureScreen()
 
-                ' Index 0 marks the multi-image set. The single-image branch uses -1 instead.
+                ' Index 0 marks the multi-image set. The single-image branch uses PRINT_CURRENT
+                ' instead.
                 screenImageIndex = 0
 
-                Graph = 5
+                Graph = FREQUENCY_GRAPH
                 Me.Refresh()
                 screenImageFrequency = CaptureScreen()
 
@@ -50,7 +51,7 @@ Partial Class frmMain
                 Me.SetTopLevel(True)
                 Me.Refresh()
                 screenImage = CaptureScreen()
-                screenImageIndex = -1
+                screenImageIndex = PRINT_CURRENT
             End If
             If Not IsNothing(selectedPrinter) Then
                 Prt = New Printing.PrintDocument
@@ -69,23 +70,24 @@ Partial Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Saves one capture per graph value 0 to 5, then restores the graph that was showing.
+    ''' Saves one capture per graph, ACTIVITY_GRID to FREQUENCY_GRAPH, then restores the graph that
+    ''' was showing.
     ''' </summary>
     Private Sub SaveAllForms()
         Dim curGraph As Integer
 
         curGraph = Graph
-        Graph = 0
+        Graph = ACTIVITY_GRID
         Call SaveThisForm()
-        Graph = 1
+        Graph = AVG_RATE_GRAPH
         Call SaveThisForm()
-        Graph = 2
+        Graph = CHAN_RATE_GRAPH
         Call SaveThisForm()
-        Graph = 3
+        Graph = AVG_THK_GRAPH
         Call SaveThisForm()
-        Graph = 4
+        Graph = CHAN_THK_GRAPH
         Call SaveThisForm()
-        Graph = 5
+        Graph = FREQUENCY_GRAPH
         Call SaveThisForm()
         ' Graph holds a Short, so the saved Integer is narrowed back.
         Graph = CShort(curGraph)
@@ -123,19 +125,19 @@ Partial Class frmMain
             ' graph within one minute get the same name.
             filename = t.Year.ToString & t.Month.ToString("00") & t.Day.ToString("00") & " " & t.Hour.ToString("00") & t.Minute.ToString("00")
 
-            ' A Graph value outside 0 to 5 saves nothing.
+            ' A Graph value outside ACTIVITY_GRID to FREQUENCY_GRAPH saves nothing.
             Select Case Graph
-                Case 0
+                Case ACTIVITY_GRID
                     screenImage.Save(folder & " Activity Capture " & filename & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 1
+                Case AVG_RATE_GRAPH
                     screenImage.Save(folder & " Avg Rate Capture " & filename & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 2
+                Case CHAN_RATE_GRAPH
                     screenImage.Save(folder & " Chan Rate Capture " & filename & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 3
+                Case AVG_THK_GRAPH
                     screenImage.Save(folder & " Avg Thick Capture " & filename & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 4
+                Case CHAN_THK_GRAPH
                     screenImage.Save(folder & " Chan Thick Capture " & filename & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
-                Case 5
+                Case FREQUENCY_GRAPH
                     screenImage.Save(folder & " FREQUENCY Capture " & filename & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
             End Select
         Catch ex As Exception

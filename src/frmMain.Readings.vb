@@ -151,18 +151,18 @@ Partial Friend Class frmMain
 
         UpdateDisplays()
 
-        ' Only in run mode 2 are samples logged, graphed and advanced; in other modes each read
+        ' Only in RUN_MODE are samples logged, graphed and advanced; in other modes each read
         ' overwrites the same Sample column.
-        If RunMode = 2 Then
-            If gnLogType > 0 Then UpdateDataLog()
+        If RunMode = RUN_MODE Then
+            If gnLogType > LOG_NONE Then UpdateDataLog()
 
             mdLastGraphReading = AvgData(0, Sample)
             UpdateGraph()
 
             Sample = Sample + 1
-            ' Sample stays below 500. On reaching it, writing restarts at StartSample and RollOver
-            ' records that older columns are about to be overwritten.
-            If Sample >= 500 Then
+            ' Sample stays below MAXSAMPLES. On reaching it, writing restarts at StartSample and
+            ' RollOver records that older columns are about to be overwritten.
+            If Sample >= MAXSAMPLES Then
                 Sample = StartSample
                 RollOver = True
             End If
@@ -184,7 +184,7 @@ Partial Friend Class frmMain
 
             Case Is < LastSample
                 ' the samples from LastSample to the end of the buffer, then those from its start
-                nPoints = 500 - LastSample
+                nPoints = MAXSAMPLES - LastSample
                 PlotData(nPoints, LastSample)
                 PlotData(Sample, StartSample)
         End Select
@@ -316,9 +316,9 @@ Partial Friend Class frmMain
 
         My.Settings.Reload()
 
-        ' RunMode 3 is set while the form closes. End stops the program at once, without further
+        ' CLOSE_MODE is set while the form closes. End stops the program at once, without further
         ' events.
-        If RunMode = 3 Then
+        If RunMode = CLOSE_MODE Then
             End
         Else
             ' Slots 0 to 99 hold films numbered 1 to 100.
@@ -354,9 +354,9 @@ Partial Friend Class frmMain
             Me.Show()
             Application.DoEvents()
 
-            ' Mode 0 keeps the update timer off during setup. On a first run the communications
-            ' dialog puts the program in mode 1 once it connects.
-            RunMode = 0
+            ' LOAD_MODE keeps the update timer off during setup. On a first run the communications
+            ' dialog puts the program in STOP_MODE once it connects.
+            RunMode = LOAD_MODE
 
             If My.Settings.firstRun Then
                 frmComm.ShowDialog()
@@ -368,9 +368,9 @@ Partial Friend Class frmMain
                     mnuSetupComm.Enabled = True
                     status.Text = "Check communications settings"
                 End If
-                ' Mode 1 is entered even if CommInit failed; its setter enables the timer only
+                ' STOP_MODE is entered even if CommInit failed; its setter enables the timer only
                 ' when OnLine.
-                RunMode = 1
+                RunMode = STOP_MODE
             End If
 
             InitForm()
@@ -383,7 +383,7 @@ Partial Friend Class frmMain
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
         ' If a run was active, this writes its End line to the log before settings are saved.
-        RunMode = 3
+        RunMode = CLOSE_MODE
         INIWrite()
 
         ' Cancel is never changed, so closing always proceeds.
@@ -463,10 +463,10 @@ Partial Friend Class frmMain
         Set(ByVal Value As Short)
             Dim sLogMsg As String
 
-            ' This uses the old mode, so it has to run before mnMode changes. Leaving mode 2 by
+            ' This uses the old mode, so it has to run before mnMode changes. Leaving RUN_MODE by
             ' any path appends the End line to the log.
-            If mnMode = 2 Then
-                If gnLogType > 0 Then
+            If mnMode = RUN_MODE Then
+                If gnLogType > LOG_NONE Then
                     sLogMsg = ControlChars.NewLine & "End:     Date: " & Now.ToString("G") & "   Film: " & CommFilm(ActiveFilm).FilmName & ControlChars.NewLine & ControlChars.NewLine
                     System.IO.File.AppendAllText(gsLogFile, sLogMsg)
                 End If
@@ -474,10 +474,10 @@ Partial Friend Class frmMain
 
             mnMode = Value
 
-            ' RunMode now reads the new value. Mode 3 matches neither Select, so closing leaves
-            ' the controls and the timer as they were.
+            ' RunMode now reads the new value. CLOSE_MODE matches neither Select, so closing
+            ' leaves the controls and the timer as they were.
             Select Case RunMode
-                Case 2
+                Case RUN_MODE
                     cboFilms.Enabled = False
                     mnuFileLog.Enabled = False
                     mnuSetupFilms.Enabled = False
@@ -485,7 +485,7 @@ Partial Friend Class frmMain
                     mnuSetupSystem.Enabled = False
                     mnuSetupGraphs.Enabled = False
                     mnuHelpAbout.Enabled = False
-                Case 0, 1
+                Case LOAD_MODE, STOP_MODE
                     cboFilms.Enabled = True
                     mnuFileLog.Enabled = True
                     mnuSetupFilms.Enabled = True
@@ -496,9 +496,9 @@ Partial Friend Class frmMain
             End Select
 
             Select Case RunMode
-                Case 0
+                Case LOAD_MODE
                     tmrUpdate.Enabled = False
-                Case 1
+                Case STOP_MODE
                     tmrUpdate.Enabled = OnLine
                     cmdStartStop.Text = "START"
                     cmdStartStop.BackColor = Color.Lime
@@ -507,7 +507,7 @@ Partial Friend Class frmMain
                     Else
                         status.Text = "Offline - Check Communications"
                     End If
-                Case 2
+                Case RUN_MODE
                     tmrUpdate.Enabled = OnLine
                     If OnLine Then
                         ' The run number only advances when the instrument is online.
@@ -564,17 +564,17 @@ Partial Friend Class frmMain
             Dim i As Short
             mnDisplay = Value
 
-            ' 1 shows rate, 2 thickness and 3 frequency. For thickness, the unit comes from
-            ' FreqDisp2, and other unit codes leave the labels unchanged.
+            ' For thickness, the unit comes from FreqDisp2, and other unit codes leave the labels
+            ' unchanged.
             Select Case (Value)
-                Case 1
+                Case RATE_DISPLAY
                     mnuSensorRate.Checked = True
                     mnuSensorThick.Checked = False
                     mnuSensorFreq.Checked = False
                     For i = 1 To 6
                         LblData(i).Text = "Rate " & i & " (A/s)"
                     Next
-                Case 2
+                Case THICK_DISPLAY
                     mnuSensorRate.Checked = False
                     mnuSensorThick.Checked = True
                     mnuSensorFreq.Checked = False
@@ -592,7 +592,7 @@ Partial Friend Class frmMain
                                 _LblData_2.Text = "Avg Thick  (mg)"
                         End Select
                     Next
-                Case 3
+                Case FREQ_DISPLAY
                     mnuSensorRate.Checked = False
                     mnuSensorThick.Checked = False
                     mnuSensorFreq.Checked = True
@@ -643,33 +643,33 @@ Partial Friend Class frmMain
 
     Public Sub mnuGraphAvgRate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphAvgRate.Click
         ' The check stops a click on the current graph from selecting it again.
-        If mnuGraphAvgRate.Checked = False Then Graph = 1
+        If mnuGraphAvgRate.Checked = False Then Graph = AVG_RATE_GRAPH
     End Sub
     Public Sub mnuGraphChanRate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphChanRate.Click
-        If mnuGraphChanRate.Checked = False Then Graph = 2
+        If mnuGraphChanRate.Checked = False Then Graph = CHAN_RATE_GRAPH
     End Sub
 
     Public Sub mnuGraphAvgThk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphAvgThk.Click
-        If mnuGraphAvgThk.Checked = False Then Graph = 3
+        If mnuGraphAvgThk.Checked = False Then Graph = AVG_THK_GRAPH
     End Sub
     Public Sub mnuGraphChanThk_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphChanThk.Click
-        If mnuGraphChanThk.Checked = False Then Graph = 4
+        If mnuGraphChanThk.Checked = False Then Graph = CHAN_THK_GRAPH
     End Sub
     Public Sub mnuGraphChanFreq_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGraphChanFreq.Click
-        If mnuGraphChanFreq.Checked = False Then Graph = 5
+        If mnuGraphChanFreq.Checked = False Then Graph = FREQUENCY_GRAPH
     End Sub
 
 
     Public Sub mnuSensorRate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSensorRate.Click
-        If mnuSensorRate.Checked = False Then Display = 1
+        If mnuSensorRate.Checked = False Then Display = RATE_DISPLAY
     End Sub
 
     Public Sub mnuSensorThick_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSensorThick.Click
-        If mnuSensorThick.Checked = False Then Display = 2
+        If mnuSensorThick.Checked = False Then Display = THICK_DISPLAY
     End Sub
 
     Public Sub mnuSensorFreq_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSensorFreq.Click
-        If mnuSensorFreq.Checked = False Then Display = 3
+        If mnuSensorFreq.Checked = False Then Display = FREQ_DISPLAY
     End Sub
 
     Public Sub mnuHelpAbout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpAbout.Click
@@ -833,7 +833,7 @@ Partial Friend Class frmMain
                 mnuGraphChanThk.Checked = False
                 mnuGraphChanFreq.Checked = False
                 mnuSetupGraphs.Enabled = True
-                Graph = 1
+                Graph = AVG_RATE_GRAPH
             Case "SensorRate"
                 mnuGraphAvgRate.Checked = False
                 mnuGraphChanRate.Checked = True
@@ -841,7 +841,7 @@ Partial Friend Class frmMain
                 mnuGraphChanThk.Checked = False
                 mnuGraphChanFreq.Checked = False
                 mnuSetupGraphs.Enabled = True
-                Graph = 2
+                Graph = CHAN_RATE_GRAPH
             Case "AvgThick"
                 mnuGraphAvgRate.Checked = False
                 mnuGraphChanRate.Checked = False
@@ -849,7 +849,7 @@ Partial Friend Class frmMain
                 mnuGraphChanThk.Checked = False
                 mnuGraphChanFreq.Checked = False
                 mnuSetupGraphs.Enabled = True
-                Graph = 3
+                Graph = AVG_THK_GRAPH
             Case "SensorThick"
                 mnuGraphAvgRate.Checked = False
                 mnuGraphChanRate.Checked = False
@@ -857,7 +857,7 @@ Partial Friend Class frmMain
                 mnuGraphChanThk.Checked = True
                 mnuGraphChanFreq.Checked = False
                 mnuSetupGraphs.Enabled = True
-                Graph = 4
+                Graph = CHAN_THK_GRAPH
                 InitGraphs()
             Case "Frequency"
                 mnuGraphAvgRate.Checked = False
@@ -866,7 +866,7 @@ Partial Friend Class frmMain
                 mnuGraphChanThk.Checked = False
                 mnuGraphChanFreq.Checked = True
                 mnuSetupGraphs.Enabled = True
-                Graph = 5
+                Graph = FREQUENCY_GRAPH
             Case "ActivityTab"
                 mnuGraphAvgRate.Checked = False
                 mnuGraphChanRate.Checked = False
@@ -874,7 +874,7 @@ Partial Friend Class frmMain
                 mnuGraphChanThk.Checked = False
                 mnuGraphChanFreq.Checked = False
                 mnuSetupGraphs.Enabled = False
-                Graph = 0
+                Graph = ACTIVITY_GRID
         End Select
     End Sub
 
@@ -892,17 +892,17 @@ Partial Friend Class frmMain
 
             mnGraph = value
             Select Case value
-                Case 2
+                Case CHAN_RATE_GRAPH
                     graphTabs.SelectTab("SensorRate")
-                Case 3
+                Case AVG_THK_GRAPH
                     graphTabs.SelectTab("AvgThick")
-                Case 4
+                Case CHAN_THK_GRAPH
                     graphTabs.SelectTab("SensorThick")
-                Case 1
+                Case AVG_RATE_GRAPH
                     graphTabs.SelectTab("AvgRate")
-                Case 5
+                Case FREQUENCY_GRAPH
                     graphTabs.SelectTab("Frequency")
-                Case 0
+                Case ACTIVITY_GRID
                     graphTabs.SelectTab("ActivityTab")
             End Select
 

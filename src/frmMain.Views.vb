@@ -23,11 +23,11 @@ Partial Friend Class frmMain
             .yTitle = "Å/s"
 
             ' All six lines are reset and ranged even on graphs that draw fewer. Cursor and Points
-            ' at 0 start each line empty, with up to 500 points.
+            ' at 0 start each line empty, with up to MAXSAMPLES points.
             For idx = 0 To 5
                 .lines(idx).Cursor = 0
                 .lines(idx).Points = 0
-                .lines(idx).MaxPoints = 500
+                .lines(idx).MaxPoints = MAXSAMPLES
                 .lines(idx).xMinRange = 0
                 .lines(idx).xMaxRange = My.Settings.GraphXRange
                 .lines(idx).yMinRange = My.Settings.AvgRateGraphYMin
@@ -68,7 +68,7 @@ Partial Friend Class frmMain
             For idx = 0 To 5
                 .lines(idx).Cursor = 0
                 .lines(idx).Points = 0
-                .lines(idx).MaxPoints = 500
+                .lines(idx).MaxPoints = MAXSAMPLES
                 .lines(idx).xMinRange = 0
                 .lines(idx).xMaxRange = My.Settings.GraphXRange
                 .lines(idx).yMinRange = My.Settings.SensorRateGraphYMin
@@ -117,7 +117,7 @@ Partial Friend Class frmMain
             For idx = 0 To 5
                 .lines(idx).Cursor = 0
                 .lines(idx).Points = 0
-                .lines(idx).MaxPoints = 500
+                .lines(idx).MaxPoints = MAXSAMPLES
                 .lines(idx).xMaxRange = My.Settings.GraphXRange
 
                 .lines(idx).yMinRange = My.Settings.AvgThickGraphYMin
@@ -166,7 +166,7 @@ Partial Friend Class frmMain
             For idx = 0 To 5
                 .lines(idx).Cursor = 0
                 .lines(idx).Points = 0
-                .lines(idx).MaxPoints = 500
+                .lines(idx).MaxPoints = MAXSAMPLES
                 .lines(idx).xMinRange = 0
                 .lines(idx).xMaxRange = My.Settings.GraphXRange
                 .lines(idx).yMinRange = My.Settings.SensorThickGraphYMin
@@ -206,7 +206,7 @@ Partial Friend Class frmMain
             For idx = 0 To 5
                 .lines(idx).Cursor = 0
                 .lines(idx).Points = 0
-                .lines(idx).MaxPoints = 500
+                .lines(idx).MaxPoints = MAXSAMPLES
                 .lines(idx).xMinRange = 0
                 .lines(idx).xMaxRange = My.Settings.GraphXRange
                 .lines(idx).yMinRange = My.Settings.FrequencyGraphYMin
@@ -244,14 +244,14 @@ Partial Friend Class frmMain
 		Dim fileEnd As String
 		Dim baseName As String
 		Dim fInfo As System.IO.FileInfo
-        ' 1 overwrites one file each run, 2 appends to it, 3 writes a separate numbered file per
-        ' run.
+        ' LOG_OVERWRITE overwrites one file each run, LOG_APPEND appends to it, LOG_BYRUNNUM writes
+        ' a separate numbered file per run.
         Select Case gnLogType
-            Case 1
+            Case LOG_OVERWRITE
                 System.IO.File.Delete(gsLogFile)
-            Case 2
+            Case LOG_APPEND
                 'Let the append function create the file if it doesn't exist
-            Case 3
+            Case LOG_BYRUNNUM
                 delimPosn = gsBaseLogFilename.LastIndexOf(".")
 
                 fileEnd = ".log"
@@ -276,8 +276,8 @@ Partial Friend Class frmMain
         ' Check to see if the file has exceeded 1 Mbytes.
         If System.IO.File.Exists(gsLogFile) Then
             fInfo = New System.IO.FileInfo(gsLogFile)
-            ' The limit is 1,000,000 bytes. Types 1 and 3 have already deleted the file, so in
-            ' practice this check hits append mode.
+            ' The limit is 1,000,000 bytes. LOG_OVERWRITE and LOG_BYRUNNUM have already deleted the
+            ' file, so in practice this check hits append mode.
             If fInfo.Length > 1000000 Then
                 ' DoEvents lets pending messages run before the modal prompt.
                 System.Windows.Forms.Application.DoEvents()
@@ -317,7 +317,7 @@ Partial Friend Class frmMain
 
             If SQM160Comm.OnLine Then
                 Select Case SQM160Comm.CommStatus
-                    Case 0 'Run mode, fetching data
+                    Case COMM_OK 'Run mode, fetching data
                         ReadSQM()
                         ' UI handlers only raise these flags. The commands run here, after
                         ' ReadSQM, so all controller traffic happens on the timer tick.
@@ -339,13 +339,13 @@ Partial Friend Class frmMain
                         End If
                         If mbRequestShutter Then
                             ' The toggle reads mnLocalShutter, which is refreshed from Shutter
-                            ' only while RunMode is not 0.
+                            ' only while RunMode is not LOAD_MODE.
                             If mnLocalShutter = 0 Then
                                 Shutter = 1
                                 ' Opening the shutter in batch mode also requests a mode change,
                                 ' which the block below applies in this same tick, moving RunMode
-                                ' from 1 to 2.
-                                If RunMode = 1 Then 'batch mode
+                                ' from STOP_MODE to RUN_MODE.
+                                If RunMode = STOP_MODE Then 'batch mode
                                     mbRequestMode = True
                                 End If
 
@@ -354,9 +354,9 @@ Partial Friend Class frmMain
                             End If
                             mbRequestShutter = False
                         End If
-                        ' With RunMode 0, the button caption and any pending mode request are left
+                        ' In LOAD_MODE, the button caption and any pending mode request are left
                         ' untouched.
-                        If RunMode <> 0 Then
+                        If RunMode <> LOAD_MODE Then
                             mnLocalShutter = Shutter
                             If mnLocalShutter > 0 Then
                                 cmdShutter.Text = "Close Shutter"
@@ -365,28 +365,28 @@ Partial Friend Class frmMain
                             End If
                             If mbRequestMode Then
                                 mbRequestMode = False
-                                If RunMode = 1 Then 'batch mode
-                                    RunMode = 2 'off mode
+                                If RunMode = STOP_MODE Then 'batch mode
+                                    RunMode = RUN_MODE
                                 Else
-                                    RunMode = 1
+                                    RunMode = STOP_MODE
                                 End If
 
                             End If
 
                         End If
-                    Case 1 'Comm Error - try re-initializing
-                        If RunMode <> 0 Then
+                    Case COMM_TIMEOUT 'Comm Error - try re-initializing
+                        If RunMode <> LOAD_MODE Then
                             CommInit()
                         End If
                     Case Else ' break out the error
                         ' Any other status is cleared so the next tick tries a normal read again.
-                        CommStatus = 0
+                        CommStatus = COMM_OK
                 End Select
             Else 'comm port is not open
-                ' RunMode 2 with the port closed is treated as a restart request. It is reset to 1
-                ' before CommInit.
-                If RunMode = 2 Then 'flag to restart
-                    RunMode = 1
+                ' RUN_MODE with the port closed is treated as a restart request. It is reset to
+                ' STOP_MODE before CommInit.
+                If RunMode = RUN_MODE Then 'flag to restart
+                    RunMode = STOP_MODE
                     CommInit()
                 End If
             End If
@@ -620,7 +620,7 @@ Partial Friend Class frmMain
     Private Sub pd_PrintPages(ByVal sender As Object, _
                       ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
 
-        ' Pages print from screenImageIndex. A value of -1 prints only screenImage as one page.
+        ' Pages print from screenImageIndex. PRINT_CURRENT prints only screenImage as one page.
         ' Starting at 0 steps through six stored images, one per page, then resets the index to
         ' 0.
         Dim imageRec As RectangleF
@@ -635,7 +635,7 @@ Partial Friend Class frmMain
 
         Select Case screenImageIndex
 
-            Case -1
+            Case PRINT_CURRENT
 
                 imageRatio = (screenImage.Height / screenImage.Width)
                 If imageRatio < screenRatio Then

@@ -97,11 +97,11 @@ Partial Friend Class frmMain
 	''' VB array bounds are inclusive upper limits, so this holds 3 rows by 501 columns (indices 0
 	''' to 2 and 0 to 500), 1,503 values in all.
 	''' </summary>
-	Private AvgData(2, 500) As Double
+	Private AvgData(2, MAXSAMPLES) As Double
 	''' <summary>
 	''' 7 rows by 501 columns, indices 0 to 6 and 0 to 500.
 	''' </summary>
-	Private ChData(6, 500) As Double
+	Private ChData(6, MAXSAMPLES) As Double
     ''' <summary>
     ''' Six values, indices 0 to 5.
     ''' </summary>

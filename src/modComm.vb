@@ -163,13 +163,12 @@ Module modComm
         On Error GoTo MyCatch
         CommStatus = COMM_BUSY
 
-        ' gnCommType 0 is serial, 1 is USB and 2 is TCP. Any other value leaves lbOpen False and
-        ' sets COMM_NOPORT.
+        ' Any other gnCommType leaves lbOpen False and sets COMM_NOPORT.
         Select Case gnCommType
-            Case 0
+            Case COMM_RS232
                 MSCommOpen()
                 lbOpen = port.IsOpen
-            Case 1
+            Case COMM_USB
                 ' If the stored serial number is not found but exactly one device is present, that
                 ' device's serial is adopted and the search runs again.
                 If Not FindUSBInstrument(gsUSBSerNum) Then
@@ -197,7 +196,7 @@ Module modComm
                         lbOpen = False
                     End If
                 End If
-            Case 2
+            Case COMM_ENET
                 netPort = gsEPort
                 netHost = gsEAddress
                 ' A TcpClient connects only once, so the link is closed and a new client connects.
@@ -435,18 +434,18 @@ MyCatch:
                 ' write bytes to the active communication device
                 '
                 Select Case gnCommType
-                    Case 0
+                    Case COMM_RS232
                         If port.IsOpen Then
                             ' Unread input is discarded first, so only bytes arriving after this
                             ' send are parsed as the reply.
                             port.ReadExisting()
                             port.Write(byMsg, 0, byMsg.Length)
                         End If
-                    Case 1
+                    Case COMM_USB
                         If modUSB.USBTxByte(glUSBHandle, byMsg) Then
                             Call modUSB.USBClose(glUSBHandle)
                         End If
-                    Case 2
+                    Case COMM_ENET
                         If net.Connected Then
                             netstream.Write(byMsg, 0, byMsg.Length)
                         End If
@@ -593,16 +592,16 @@ MyCatch:
                 msRcvMsg = ""
                 ' write bytes to the active communication device
                 Select Case gnCommType
-                    Case 0
+                    Case COMM_RS232
                         If port.IsOpen Then
                             port.ReadExisting()
                             port.Write(byMsg, 0, byMsg.Length)
                         End If
-                    Case 1
+                    Case COMM_USB
                         If modUSB.USBTxByte(glUSBHandle, byMsg) Then
                             Call modUSB.USBClose(glUSBHandle)
                         End If
-                    Case 2
+                    Case COMM_ENET
                         If net.Connected Then
                             netstream.Write(byMsg, 0, byMsg.Length)
                         End If
@@ -684,16 +683,16 @@ MyCatch:
                 msRcvMsg = ""
                 ' write bytes to the active communication device
                 Select Case gnCommType
-                    Case 0
+                    Case COMM_RS232
                         If port.IsOpen Then
                             port.ReadExisting()
                             port.Write(byMsg, 0, byMsg.Length)
                         End If
-                    Case 1
+                    Case COMM_USB
                         If modUSB.USBTxByte(glUSBHandle, byMsg) Then
                             Call modUSB.USBClose(glUSBHandle)
                         End If
-                    Case 2
+                    Case COMM_ENET
                         If net.Connected Then
                             netstream.Write(byMsg, 0, byMsg.Length)
                         End If
@@ -825,7 +824,7 @@ MyCatch:
                 CommStatus = COMM_TIMEOUT 'Response not received within 3 seconds so timout
             Else
                 Select Case gnCommType
-                    Case 0
+                    Case COMM_RS232
                         If port.IsOpen Then
                             Do While port.BytesToRead > 0
                                 byR = port.ReadByte()
@@ -834,7 +833,7 @@ MyCatch:
                         Else
                             CommStatus = COMM_NOPORT
                         End If
-                    Case 1
+                    Case COMM_USB
                         If glUSBHandle > 0 Then
                             ' The buffer is zeroed on every poll so old bytes are not fed again;
                             ' the zero padding is skipped by CommResponse.
@@ -848,7 +847,7 @@ MyCatch:
                                 c = c + 1
                             Loop
                         End If
-                    Case 2
+                    Case COMM_ENET
                         If net.Connected Then
                             Do While netstream.DataAvailable
                                 byR = netstream.ReadByte()

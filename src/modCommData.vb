@@ -42,7 +42,7 @@ Friend Module modCommData
     Private nDeltaValue As Double
 	
 	''' <summary>
-	''' Returns 0 on success and -1 on any failure, including status 9, a short reply or a parse
+	''' Returns 0 on success and -1 on any failure, including COMM_BUSY, a short reply or a parse
 	''' error.
 	''' </summary>
 	Public Function Read160Data() As Short
@@ -66,7 +66,7 @@ Friend Module modCommData
 		Try
 			szData = Nothing
 			
-			If CommStatus <> 9 Then
+			If CommStatus <> COMM_BUSY Then
 				Dim CommTxBMsg(0) As Byte
                 CommTxBMsg(0) = Asc("W")
                 ' Comparing a String to Nothing is also true for an empty string, so empty replies
@@ -169,7 +169,7 @@ Friend Module modCommData
 		
         nDeltaValue = 3
 		
-		If CommStatus <> 9 Then
+		If CommStatus <> COMM_BUSY Then
             t = VB.Timer()
 			
 			For i = 1 To NumChans

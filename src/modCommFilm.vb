@@ -14,8 +14,8 @@ Module modCommFilm
 	Public CommFilm(99) As FilmType
 	
 	''' <summary>
-	''' The setter sends "D" with the number. mnActiveFilm changes only when status is not 9, and
-	''' the reply is not checked.
+	''' The setter sends "D" with the number. mnActiveFilm changes only when status is not COMM_BUSY,
+	''' and the reply is not checked.
 	''' </summary>
 	Public Property ActiveFilm() As Short
 		Get
@@ -23,7 +23,7 @@ Module modCommFilm
 		End Get
 		Set(ByVal Value As Short)
 			Dim CommTxSMsg(1) As Byte
-			If CommStatus <> 9 Then
+			If CommStatus <> COMM_BUSY Then
                 CommTxSMsg(0) = Asc("D")
                 CommTxSMsg(1) = CStr(Value)
 				Dim szData As String = CommTxS("D" & Value)
@@ -33,7 +33,7 @@ Module modCommFilm
 	End Property
 	
 	''' <summary>
-	''' Returns -1 on status 9 or on a reply of 13 characters or fewer, 0 otherwise.
+	''' Returns -1 on COMM_BUSY or on a reply of 13 characters or fewer, 0 otherwise.
 	''' </summary>
 	Public Function Get160Film(ByVal nSQMFilm As Short, ByVal nCommFilm As Short) As Short
 		
@@ -50,7 +50,7 @@ Module modCommFilm
         Dim szPhrase As String
         Dim szDataArray() As String
 		
-		If CommStatus <> 9 Then
+		If CommStatus <> COMM_BUSY Then
 			' The film number is offset by Asc("0"), so film 3 is sent as 51, the code of "3".
 			Dim CommTxBMsg() As Byte = modComm.makeMsgCAS("A", nSQMFilm + Asc("0"), "?")
 			szData = CommTxB(CommTxBMsg)
@@ -171,7 +171,7 @@ Module modCommFilm
         szData = CommTxB(CommTxBMsg)
 
         ' Returns CommStatus when it is non-zero; the reply itself is not inspected.
-        If CommStatus <> 0 Then
+        If CommStatus <> COMM_OK Then
             Set160Film = CommStatus
         End If
 		

@@ -18,7 +18,7 @@ Module modCommOperate
         Dim CommTxBMsg() As Byte = modComm.makeMsgC("Z")
         szData = CommTxB(CommTxBMsg)
 
-        If CommStatus <> 0 Then
+        If CommStatus <> COMM_OK Then
             SendDefaults = CommStatus
         End If
 
@@ -37,7 +37,7 @@ Module modCommOperate
         Dim CommTxBMsg() As Byte = modComm.makeMsgC("S")
         szData = CommTxB(CommTxBMsg)
         
-        If CommStatus <> 0 Then
+        If CommStatus <> COMM_OK Then
             ZeroReadings = CommStatus
         End If
         
@@ -54,7 +54,7 @@ Module modCommOperate
         Dim szData As String
         Dim CommTxBMsg() As Byte = modComm.makeMsgC("T")
         szData = CommTxB(CommTxBMsg)
-        If CommStatus <> 0 Then
+        If CommStatus <> COMM_OK Then
             ZeroTime = CommStatus
         End If
         
@@ -62,7 +62,7 @@ Module modCommOperate
 	
  	''' <summary>
  	''' Get returns the digit in the fourth character of the reply, read with Val. It returns -999
- 	''' when status is 9 or the reply is five characters or shorter.
+ 	''' when status is COMM_BUSY or the reply is five characters or shorter.
  	''' </summary>
  	Public Property Shutter() As Short
 		Get
@@ -79,8 +79,8 @@ Module modCommOperate
             Dim szData As String
             Dim CommTxBMsg() As Byte = modComm.makeMsgCS("U", "?")
             szData = CommTxB(CommTxBMsg)
-            ' AndAlso skips the length test when status is 9.
-            If CommStatus <> 9 AndAlso szData.Length > 5 Then
+            ' AndAlso skips the length test when status is COMM_BUSY.
+            If CommStatus <> COMM_BUSY AndAlso szData.Length > 5 Then
                 Shutter = Val(szData.Substring(3, 1))
             Else
                 Shutter = -999

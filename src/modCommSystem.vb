@@ -37,7 +37,7 @@ Module modCommSystem
 	
 	''' <summary>
 	''' Returns -1 if either part fails; the second part ("C") is requested only while CommStatus is
-	''' 0.
+	''' COMM_OK.
 	''' </summary>
 	Public Function Get160System() As Short
 		' name:		Get160System
@@ -57,13 +57,13 @@ Module modCommSystem
         Dim szDataArray() As String
         Dim CommTxMsg() As Byte
 		
-		If CommStatus <> 9 Then
+		If CommStatus <> COMM_BUSY Then
             CommTxMsg = modComm.makeMsgCS("B", "?")
             szData = CommTxB(CommTxMsg)
             ' Collapses double spaces so Split gives one entry per field.
             szData = szData.Replace("  ", " ")
 
-			If CommStatus = 0 Then
+			If CommStatus = COMM_OK Then
 				' An empty reply leaves CommSys1 unchanged and does not count as a failure.
 				If szData <> "" Then
                     ' Drops three leading and two trailing characters and needs eleven fields:
@@ -95,13 +95,13 @@ Module modCommSystem
 		
 		' Read second part of system config
 		
-		If CommStatus = 0 Then
+		If CommStatus = COMM_OK Then
             CommTxMsg = modComm.makeMsgCS("C", "?")
             szData = CommTxB(CommTxMsg)
             szData = szData.Replace("  ", " ")
 
 			' A reply of five characters or fewer holds no data, and the read fails.
-			If CommStatus = 0 And Len(szData) > 5 Then
+			If CommStatus = COMM_OK And Len(szData) > 5 Then
                 szDataArray = szData.Substring(3, szData.Length - 5).Trim.Split(" "c)
 				With CommSys2
                     .FMin = Double.Parse(szDataArray(0), CultureInfo.InvariantCulture)
@@ -155,7 +155,7 @@ Module modCommSystem
         Dim CommTxMsg() As Byte = modComm.makeMsgCS("B", szComm)
         szData = CommTxB(CommTxMsg)
 
-        If CommStatus <> 0 Then
+        If CommStatus <> COMM_OK Then
             Set160System = CommStatus
             Exit Function
         End If
@@ -171,7 +171,7 @@ Module modCommSystem
         CommTxMsg = modComm.makeMsgCS("C", szComm)
         szData = CommTxB(CommTxMsg)
 
-        If CommStatus <> 0 Then
+        If CommStatus <> COMM_OK Then
             Set160System = CommStatus
             Exit Function
         End If
