@@ -177,8 +177,6 @@ Public Class FilmTerms
         Dim msgcursor As Cursor = Me.Cursor
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim myCursor As Cursor = Me.Cursor
-            Me.Cursor = Cursors.WaitCursor
             If Not File.Exists(modUtil.DBFileName) Then
                 If modComm.OnLine Then
                     frmMain.status.Text = "Building Database from Instrument"
@@ -192,7 +190,7 @@ Public Class FilmTerms
                     For i = 1 To modComm.LastFilm
                         ' A zero return is taken as success. The first failure ends the loop and
                         ' keeps the films read so far.
-                        If Get160Film(CType(i, Short), CType(i, Short)) = 0 Then
+                        If Get160Film(i, i) = 0 Then
                             CommToDBFilm(i)
                         Else
                             MsgBox("Error reading Film number " & i, MsgBoxStyle.Critical, "Upload Error!")
@@ -221,7 +219,7 @@ Public Class FilmTerms
                     ' Percent done, assigned with rounding: LastFilm 3 and i = 1 gives 33.33,
                     ' stored as 33.
                     progress.Value = i * 100 / modComm.LastFilm
-                    If Get160Film(CType(i, Short), CType(i, Short)) = 0 Then
+                    If Get160Film(i, i) = 0 Then
                         CommToDBFilm(i)
                     Else
                         MsgBox("Error reading Film number " & i, MsgBoxStyle.Critical, "Upload Error!")
@@ -308,7 +306,6 @@ Public Class FilmTerms
     ''' matches or the array is unset.
     ''' </summary>
     Private Function findFilm(ByVal name As String) As FilmType
-        Dim bFound As Boolean = False
         Dim i As Integer
         Dim result As FilmType = Nothing
         i = 0
@@ -800,7 +797,7 @@ Public Class FilmTerms
         ReDim films(maxFilms - 1)
         For i = 1 To modComm.LastFilm
             progress.Value = i * 100 / modComm.LastFilm
-            If Get160Film(CType(i, Short), CType(i, Short)) = 0 Then
+            If Get160Film(i, i) = 0 Then
                 CommToDBFilm(i)
             Else
                 MsgBox("Error reading Film number " & i, MsgBoxStyle.Critical, "Upload Error!")
@@ -1015,7 +1012,7 @@ Public Class FilmTerms
                             End If
                         End If
                         If CommFilm(0).SensAvg <> (film.SensAvg And iSensAvg) Then
-                            If VerifyError(ifilm, FILM_SENSAVG, CType(CommFilm(0).SensAvg, Integer)) = vbCancel Then
+                            If VerifyError(ifilm, FILM_SENSAVG, CommFilm(0).SensAvg) = vbCancel Then
                                 bBadDnload = True
                             End If
                         End If
@@ -1061,7 +1058,7 @@ Public Class FilmTerms
             Case FILM_TIMESP
                 sMsg = sMsg & "Time Setpoint = " & film.TimeSP
             Case FILM_SENSAVG
-                sMsg = sMsg & "Sensor Average = " & CType(film.SensAvg, Integer)
+                sMsg = sMsg & "Sensor Average = " & film.SensAvg
         End Select
         sMsg = sMsg & " did not download."
 
@@ -1077,7 +1074,6 @@ Public Class FilmTerms
 
     ' Take a film from the database and put it in the commstructures
     Public Sub DBFilmToComm(ByVal FNum As Integer, ByVal FName As String)
-        Dim fdata As FilmType
         Dim mdata As MaterialType
         ' Any failing step is skipped silently, so CommFilm(FNum) may keep a mix of new and
         ' earlier values. A name that is not found marks the film "NotAFilm".
@@ -1085,26 +1081,24 @@ Public Class FilmTerms
 
         film = findFilm(FName)
         If Not IsNothing(film) Then
-            fdata = film
             CommFilm(FNum).FilmNum = FNum
-            CommFilm(FNum).FilmName = fdata.FilmName
-            CommFilm(FNum).Tooling = fdata.Tooling
-            CommFilm(FNum).Thick = fdata.Thick
-            CommFilm(FNum).ThickSP = fdata.ThickSP
-            CommFilm(FNum).TimeSP = fdata.TimeSP
+            CommFilm(FNum).FilmName = film.FilmName
+            CommFilm(FNum).Tooling = film.Tooling
+            CommFilm(FNum).Thick = film.Thick
+            CommFilm(FNum).ThickSP = film.ThickSP
+            CommFilm(FNum).TimeSP = film.TimeSP
             ' The sensor 3 box of the film shown on the form decides the mask. Checked sends all
             ' bits; clear sends only sensors 1 and 2, with sensor 1 forced when neither is set.
             ' E.g. SensAvg 12 gives 12 And 3 = 0, so 1 is sent; SensAvg 6 sends 2.
             If chkSensAvg.GetItemCheckState(2) Then
-                CommFilm(FNum).SensAvg = fdata.SensAvg
+                CommFilm(FNum).SensAvg = film.SensAvg
             Else
-                If (fdata.SensAvg And &H3) = 0 Then
+                If (film.SensAvg And &H3) = 0 Then
                     CommFilm(FNum).SensAvg = 1
                 Else
-                    CommFilm(FNum).SensAvg = fdata.SensAvg And &H3
+                    CommFilm(FNum).SensAvg = film.SensAvg And &H3
                 End If
             End If
-            fdata = Nothing
             mdata = findMaterial(film.Material)
             If Not IsNothing(mdata) Then
                 CommFilm(FNum).Density = mdata.Density
@@ -1158,7 +1152,7 @@ Public Class FilmTerms
         Dim irow As Integer
         ' An empty box becomes "FILM " plus the film number.
         If txtParam_1.Text = "" Then
-            txtParam_1.Text = "FILM " & CType(film.FilmNum, String)
+            txtParam_1.Text = "FILM " & film.FilmNum
         End If
         ' Names are always 8 characters: "Al" becomes "Al" plus six spaces, and "Aluminium"
         ' becomes "Aluminiu". The padding also keeps Substring(0, 7) in range.

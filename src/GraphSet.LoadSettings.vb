@@ -119,8 +119,7 @@ Partial Class GraphSet
             Me.FrequencyYAxisRes.Value = .yAxisTickResolution
         End With
 
-        Dim tempScrollFactor As Single = frmMain.avgRateGraph.lines(0).xScrollFactor
-        Select Case tempScrollFactor
+        Select Case frmMain.avgRateGraph.lines(0).xScrollFactor
             Case Is <= 25
                 ' FindString matches by case-insensitive prefix. If no item starts with the text,
                 ' it returns -1, which clears the selection.
@@ -134,13 +133,10 @@ Partial Class GraphSet
         End Select
 
 
-        Dim currentTab As String
-        currentTab = frmMain.graphTabs.SelectedTab.Text
-
         ' These cases match the main window's tab Text, but SelectTab looks pages up by Name.
         ' "Sensor Data" has no page of its own and maps to the average rate page. Any other tab,
         ' such as the frequency graph, leaves the dialog's current page as it is.
-        Select Case currentTab
+        Select Case frmMain.graphTabs.SelectedTab.Text
             Case "Avg Rate", "Sensor Data"
                 ' If this changes the selected page, graphTabs_SelectedIndexChanged runs and moves
                 ' the main window to the matching graph. When the main window was on "Sensor
@@ -168,7 +164,6 @@ Partial Class GraphSet
         colorsCombo5.Items.Clear()
         colorsCombo6.Items.Clear()
 
-        Dim colorList As New List(Of String)
         ' The same filtered list goes into all six combos, so a colour name finds a match in each.
         ' Items are KnownColor names, which Color.FromName turns back into colours.
         For Each kc As KnownColor In System.Enum.GetValues(GetType(KnownColor))
@@ -264,10 +259,7 @@ Partial Class GraphSet
     ''' main window's tab unchanged.
     ''' </summary>
     Private Sub graphTabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles graphTabs.SelectedIndexChanged
-        Dim currentTab As String
-        currentTab = Me.graphTabs.SelectedTab.Text
-
-        Select Case currentTab
+        Select Case Me.graphTabs.SelectedTab.Text
             Case "Avg Rate"
                 frmMain.graphTabs.SelectTab("avgRate")
 

@@ -74,7 +74,7 @@ Partial Class frmMain
     ''' was showing.
     ''' </summary>
     Private Sub SaveAllForms()
-        Dim curGraph As Integer
+        Dim curGraph As Short
 
         curGraph = Graph
         Graph = ACTIVITY_GRID
@@ -89,8 +89,7 @@ Partial Class frmMain
         Call SaveThisForm()
         Graph = FREQUENCY_GRAPH
         Call SaveThisForm()
-        ' Graph holds a Short, so the saved Integer is narrowed back.
-        Graph = CShort(curGraph)
+        Graph = curGraph
     End Sub
 
     ''' <summary>

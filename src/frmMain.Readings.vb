@@ -200,12 +200,10 @@ Partial Friend Class frmMain
     ''' "1:02:05".
     ''' </summary>
     Private Function toElapsedString(ByVal val As Long) As String
-        Dim s As String
         Dim hours As Integer = CInt(Math.Floor(val / 3600000))
         Dim minutes As Integer = CInt(Math.Floor(val / 60000)) Mod 60
         Dim seconds As Integer = CInt(Math.Floor(val / 1000)) Mod 60
-        s = hours.ToString("##0") + ":" + minutes.ToString("00") + ":" + seconds.ToString("00")
-        Return s
+        Return hours.ToString("##0") + ":" + minutes.ToString("00") + ":" + seconds.ToString("00")
     End Function
 
     ''' <summary>
@@ -379,15 +377,9 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub frmMain_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim Cancel As Boolean = eventArgs.Cancel
-        Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-
         ' If a run was active, this writes its End line to the log before settings are saved.
         RunMode = CLOSE_MODE
         INIWrite()
-
-        ' Cancel is never changed, so closing always proceeds.
-        eventArgs.Cancel = Cancel
     End Sub
 
     ''' <summary>
@@ -819,13 +811,9 @@ Partial Friend Class frmMain
     End Function
 
     Private Sub graphTabs_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles graphTabs.SelectedIndexChanged
-        Dim selection As String = Nothing
-
         ' Tab names must match the strings used in the Graph setter, or neither the menu checks
         ' nor Graph follow the tab.
-        selection = graphTabs.SelectedTab.Name
-
-        Select Case selection
+        Select Case graphTabs.SelectedTab.Name
             Case "AvgRate"
                 mnuGraphAvgRate.Checked = True
                 mnuGraphChanRate.Checked = False

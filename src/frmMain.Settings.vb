@@ -22,7 +22,7 @@ Partial Friend Class frmMain
         ' BaudRate is stored as a string (see INIWrite), so a non-numeric saved value throws
         ' InvalidCastException here.
         gnBaudRate = CType(My.Settings.BaudRate, Integer)
-        gnPortName = CType(My.Settings.PortName, String)
+        gnPortName = My.Settings.PortName
         ' Fall back to the last listed port when ports exist and the saved name is blank or not in
         ' the list (FindStringExact returns -1 when not found). Only this branch sets
         ' SelectedIndex. A saved port that is found is kept but not selected here. "COM1" is used
@@ -35,18 +35,18 @@ Partial Friend Class frmMain
             gnPortName = "COM1"
         End If
 
-        gsUSBSerNum = CType(My.Settings.USBSerNum, String)
-        gsEPort = CType(My.Settings.EPort, String)
-        gsEAddress = CType(My.Settings.EAddress, String)
-        gsLogFile = CType(My.Settings.DLogFile, String)
-        gsBaseLogFilename = CType(My.Settings.BaseLogFile, String)
+        gsUSBSerNum = My.Settings.USBSerNum
+        gsEPort = My.Settings.EPort
+        gsEAddress = My.Settings.EAddress
+        gsLogFile = My.Settings.DLogFile
+        gsBaseLogFilename = My.Settings.BaseLogFile
 
         ' If the saved log path no longer exists, keep only the text after the last "\", so
         ' "C:\logs\run1.log" becomes "run1.log". A value with no backslash, or an empty one, is
         ' left unchanged.
         If Not File.Exists(gsLogFile) Then
             Dim str() As String
-            str = gsLogFile.Split(CChar("\"))
+            str = gsLogFile.Split("\"c)
             gsLogFile = str(str.Length - 1)
         End If
 
@@ -84,7 +84,7 @@ Partial Friend Class frmMain
         CommSys2.RMax = My.Settings.RMax
 
         With avgRateGraph
-            .mainTitle = CType(My.Settings.AvgRateGraphTitle, String)
+            .mainTitle = My.Settings.AvgRateGraphTitle
             ' Each graph has its X limits reset to 0,0 before the saved range and scroll factor
             ' are applied. The X range comes from one shared GraphXRange setting.
             .setXLimits(0, 0)
@@ -106,7 +106,7 @@ Partial Friend Class frmMain
         End With
 
         With avgThickGraph
-            .mainTitle = CType(My.Settings.AvgThickGraphTitle, String)
+            .mainTitle = My.Settings.AvgThickGraphTitle
             .setXLimits(0, 0)
             .setXRange(My.Settings.GraphXRange)
             .yGridSolidZero = My.Settings.AvgThickSolidYZero
@@ -124,7 +124,7 @@ Partial Friend Class frmMain
         End With
 
         With sensorRateGraph
-            .mainTitle = CType(My.Settings.SensorRateGraphTitle, String)
+            .mainTitle = My.Settings.SensorRateGraphTitle
             .setXLimits(0, 0)
             .setXRange(My.Settings.GraphXRange)
             .yGridSolidZero = My.Settings.SensorRateSolidYZero
@@ -142,7 +142,7 @@ Partial Friend Class frmMain
         End With
 
         With sensorThickGraph
-            .mainTitle = CType(My.Settings.SensorThickGraphTitle, String)
+            .mainTitle = My.Settings.SensorThickGraphTitle
             .setXLimits(0, 0)
             .setXRange(My.Settings.GraphXRange)
             .yGridSolidZero = My.Settings.SensorThickSolidYZero
@@ -160,7 +160,7 @@ Partial Friend Class frmMain
         End With
 
         With frequencyGraph
-            .mainTitle = CType(My.Settings.FrequencyGraphTitle, String)
+            .mainTitle = My.Settings.FrequencyGraphTitle
             .setXLimits(0, 0)
             .setXRange(My.Settings.GraphXRange)
             .yGridSolidZero = My.Settings.FrequencySolidYZero
@@ -190,12 +190,12 @@ Partial Friend Class frmMain
         My.Settings.GraphView = CType(Graph, UShort)
         My.Settings.CommType = CType(gnCommType, UShort)
         My.Settings.BaudRate = CType(gnBaudRate, String)
-        My.Settings.PortName = CType(gnPortName, String)
-        My.Settings.USBSerNum = CType(gsUSBSerNum, String)
-        My.Settings.EPort = CType(gsEPort, String)
-        My.Settings.EAddress = CType(gsEAddress, String)
-        My.Settings.DLogFile = CType(gsLogFile, String)
-        My.Settings.BaseLogFile = CType(gsBaseLogFilename, String)
+        My.Settings.PortName = gnPortName
+        My.Settings.USBSerNum = gsUSBSerNum
+        My.Settings.EPort = gsEPort
+        My.Settings.EAddress = gsEAddress
+        My.Settings.DLogFile = gsLogFile
+        My.Settings.BaseLogFile = gsBaseLogFilename
         My.Settings.DLogType = CType(gnLogType, UShort)
         ' DLogStart and DLogEnd are stored unsigned, so negative values cannot be saved.
         My.Settings.DLogStart = CType(glLogStart, UInteger)

@@ -404,7 +404,6 @@ Partial Friend Class frmMain
 	Private Function tbox(ByVal text As String, ByVal ronly As Boolean, ByVal fstyle As System.Drawing.FontStyle, ByVal bstyle As System.Windows.Forms.BorderStyle, ByVal halign As System.Windows.Forms.HorizontalAlignment) As System.Windows.Forms.TextBox
 		
 		Dim tb As System.Windows.Forms.TextBox
-		Dim aFont As System.Drawing.Font
 		
 		tb = New System.Windows.Forms.TextBox
 		
@@ -415,8 +414,7 @@ Partial Friend Class frmMain
 		tb.TextAlign = halign
 		tb.Text = text
 		
-		aFont = New System.Drawing.Font("System", 8, fstyle, System.Drawing.GraphicsUnit.Point)
-		tb.Font = aFont
+		tb.Font = New System.Drawing.Font("System", 8, fstyle, System.Drawing.GraphicsUnit.Point)
 		
 		tbox = tb
 		

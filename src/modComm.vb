@@ -545,14 +545,11 @@ MyCatch:
         Dim Count As Integer
         Dim byChk(1) As Byte
         Dim byMsg() As Byte
-        Dim t As DateTime
         Dim sMsg As String
         Dim asCmd() As Char
         'This should have about a 95% duty cycle.  The time is used up waiting for response
 
         Try
-            t = Now
-
             If gbCommActive Then
                 CommTxS = Nothing
                 Exit Function
@@ -585,8 +582,6 @@ MyCatch:
                 CalcChkSumByte(byMsg, byChk)
                 byMsg(byMsg.Length - 2) = byChk(0)
                 byMsg(byMsg.Length - 1) = byChk(1)
-
-                sMsg = Convert.ToChar(sCommand.Length + 34) & sCommand
 
                 'erase buffers for reception
                 msRcvMsg = ""
@@ -639,12 +634,10 @@ MyCatch:
         Dim Count As Integer
         Dim byChk(1) As Byte
         Dim byMsg() As Byte
-        Dim t As DateTime
         Dim sMsg As String
         'This should have about a 95% duty cycle.  The time is used up waiting for response
 
         Try
-            t = Now
             If gbCommActive Then
                 CommTxB = Nothing
                 Exit Function
@@ -718,8 +711,7 @@ MyCatch:
     ''' ASCIIEncoding replaces chars outside 0 to 127 with "?".
     ''' </summary>
     Public Function AscB(ByVal arg As String) As Byte()
-        Dim jx As System.Text.ASCIIEncoding = New System.Text.ASCIIEncoding()
-        Return jx.GetBytes(arg)
+        Return New System.Text.ASCIIEncoding().GetBytes(arg)
     End Function
 
     Public Function isHexDigit(ByVal cc As Char) As Boolean
@@ -730,13 +722,11 @@ MyCatch:
     ''' The high nibble comes first; for example, 200 gives "C8".
     ''' </summary>
     Public Function toHexString(ByVal uc As Byte) As String
-        Dim s As Short
         toHexString = hexToAscii((uc >> 4) Mod 16)
         toHexString = toHexString & hexToAscii(uc Mod 16)
     End Function
 
     Public Function toHexString(ByVal uc As Byte, ByVal preamble As Boolean) As String
-        Dim s As Short
         If preamble Then
             Return "\x" & toHexString(uc)
         Else
@@ -767,7 +757,6 @@ MyCatch:
 
     Public Function hexToStr(ByVal cc As Byte) As String
         Dim bi, bf As Byte
-        Dim tmp As String
         bi = cc >> 4
         If 0 <= bi And bi <= 9 Then
             hexToStr = Chr(Asc("0") + bi)
@@ -1153,12 +1142,9 @@ MyCatch:
         Dim CrcWork As Integer
         Dim LSBit As Integer
         Dim ByCnt As Integer
-        Dim ByData(-1) As Char
         Dim n As Integer
-        Dim byChar As Byte
 
         CrcWork = &H3FFF
-        ByData = Msg.ToCharArray
         For ByCnt = 0 To Msg.Length - 1
             n = Convert.ToByte(Msg(ByCnt))
             CrcWork = CrcWork Xor n

@@ -162,19 +162,13 @@ Friend Module modCommData
 	''' </summary>
 	Public Function Fake160Data() As Short
 		Dim CommTxBMsg(0) As Byte
-		Dim CommTxSMsg(1) As Byte
 		Dim i As Short
         Dim v As Double
-        Dim t As Double
 		
         nDeltaValue = 3
 		
 		If CommStatus <> COMM_BUSY Then
-            t = VB.Timer()
-			
 			For i = 1 To NumChans
-                CommTxSMsg(0) = Asc("P")
-                CommTxSMsg(1) = i
                 v = Val(CommTxS("P" & i))
 				
                 ' A stored value already carries the previous pass's shift of 3, so a steady

@@ -22,11 +22,8 @@ Module modCommFilm
 			ActiveFilm = mnActiveFilm
 		End Get
 		Set(ByVal Value As Short)
-			Dim CommTxSMsg(1) As Byte
 			If CommStatus <> COMM_BUSY Then
-                CommTxSMsg(0) = Asc("D")
-                CommTxSMsg(1) = CStr(Value)
-				Dim szData As String = CommTxS("D" & Value)
+				CommTxS("D" & Value)
 				mnActiveFilm = Value
 			End If
 		End Set
@@ -139,7 +136,6 @@ Module modCommFilm
 		Dim i As Short
 		Dim szDataString As String
         Dim csPrePad() As Char
-        Dim szData As String
 
 		With CommFilm(nFilm)
 			' Substring(0, 8) throws when the name is shorter than eight characters, so names must
@@ -168,7 +164,7 @@ Module modCommFilm
 		End With
 
         Dim CommTxBMsg() As Byte = modComm.makeMsgCAS("A", nFilm + Asc("0"), szDataString)
-        szData = CommTxB(CommTxBMsg)
+        CommTxB(CommTxBMsg)
 
         ' Returns CommStatus when it is non-zero; the reply itself is not inspected.
         If CommStatus <> COMM_OK Then

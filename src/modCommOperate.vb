@@ -12,11 +12,10 @@ Module modCommOperate
         ' calls: CommTxS
 
 
-        Dim szData As String
         ' The reply is ignored and only CommStatus decides the result; ZeroReadings and ZeroTime
         ' work the same way.
         Dim CommTxBMsg() As Byte = modComm.makeMsgC("Z")
-        szData = CommTxB(CommTxBMsg)
+        CommTxB(CommTxBMsg)
 
         If CommStatus <> COMM_OK Then
             SendDefaults = CommStatus
@@ -33,9 +32,8 @@ Module modCommOperate
         '          non-zero if we had a problem
         ' calls: CommTxS
         
-        Dim szData As String
         Dim CommTxBMsg() As Byte = modComm.makeMsgC("S")
-        szData = CommTxB(CommTxBMsg)
+        CommTxB(CommTxBMsg)
         
         If CommStatus <> COMM_OK Then
             ZeroReadings = CommStatus
@@ -51,9 +49,8 @@ Module modCommOperate
         ' returns: 0 if send was successful
         '          non-zero if we had a problem
         ' calls: CommTxS
-        Dim szData As String
         Dim CommTxBMsg() As Byte = modComm.makeMsgC("T")
-        szData = CommTxB(CommTxBMsg)
+        CommTxB(CommTxBMsg)
         If CommStatus <> COMM_OK Then
             ZeroTime = CommStatus
         End If
@@ -89,10 +86,9 @@ Module modCommOperate
 			
 		End Get
 		Set(ByVal Value As Short)
-            Dim szData As String
             ' The setter sends the value as text with no status check and discards the reply.
             Dim CommTxBMsg() As Byte = modComm.makeMsgCS("U", CStr(Value))
-            szData = CommTxB(CommTxBMsg)
+            CommTxB(CommTxBMsg)
 		End Set
 	End Property
 End Module

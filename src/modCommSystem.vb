@@ -135,7 +135,6 @@ Module modCommSystem
 		'           non--zero on error
 		' calls:	CommTxS, Format$
 		
-		Dim szData As String
         Dim szComm As String
 		
 		' Values are joined with a trailing space, in text with a point for the decimal separator as
@@ -153,7 +152,7 @@ Module modCommSystem
         szComm = szComm & CommSys1.XTool(5).ToString(CultureInfo.InvariantCulture) & " "
 
         Dim CommTxMsg() As Byte = modComm.makeMsgCS("B", szComm)
-        szData = CommTxB(CommTxMsg)
+        CommTxB(CommTxMsg)
 
         If CommStatus <> COMM_OK Then
             Set160System = CommStatus
@@ -169,7 +168,7 @@ Module modCommSystem
 		szComm = szComm & CommSys2.EtchMode.ToString(CultureInfo.InvariantCulture) & " "
 		
         CommTxMsg = modComm.makeMsgCS("C", szComm)
-        szData = CommTxB(CommTxMsg)
+        CommTxB(CommTxMsg)
 
         If CommStatus <> COMM_OK Then
             Set160System = CommStatus

@@ -304,10 +304,6 @@ Module modUSB
             ' Only the count reaches the caller. The status stays in mlStatus, so a library error
             ' is only visible there.
             mlStatus = SI_GetNumDevices(iNumDevices)
-
-            If iNumDevices > 0 Then
-                Dim sDevices(iNumDevices - 1)
-            End If
         Catch ex As Exception
             ' This is reached if the library cannot be loaded or called. iNumDevices is then still
             ' 0.
@@ -357,7 +353,6 @@ Module modUSB
 
     Function USBClose(ByRef USBHandle As Long) As Integer
 
-        USBClose = USBHandle
         USBClose = SI_Close(USBHandle)
     End Function
 

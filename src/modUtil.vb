@@ -231,7 +231,6 @@ L1:
 
     Public Function TimeDiff(ByVal TimeStart As Single, ByVal TimeEnd As Single) As Single
         ' Return the time difference in seconds between 2 times, allowing for a midnight rollover
-        Dim fDiff As Single
 
         ' Both times are seconds since midnight. A start later than the end means the end passed
         ' midnight, so one day is added: start 86390 and end 10 give 20. Only one rollover can be
@@ -239,8 +238,7 @@ L1:
         If TimeStart > TimeEnd Then
             TimeEnd = TimeEnd + (24.0# * 60 * 60)
         End If
-        fDiff = TimeEnd - TimeStart
-        Return fDiff
+        Return TimeEnd - TimeStart
 
     End Function
 
