@@ -542,7 +542,7 @@ Public Class FilmTerms
                 dbWR.WriteComment("Saving " & Now.ToLongDateString & " " & Now.ToLongTimeString)
                 dbWR.WriteWhitespace(vbCrLf)
                 ' The root name must match the "sqm160" element that DBReadTables looks for.
-                dbWR.WriteStartElement("sqm" & "160")
+                dbWR.WriteStartElement("sqm160")
                 dbWR.WriteWhitespace(vbCrLf & " ")
                 dbWR.WriteStartElement("films")
                 If Not IsNothing(films) AndAlso films.Length > 0 Then
@@ -1144,7 +1144,7 @@ Public Class FilmTerms
                 CommFilm(FNum).FilmName, Name, CommFilm(FNum).Tooling, _
                 CommFilm(FNum).Thick, CommFilm(FNum).ThickSP, _
                 CType(CommFilm(FNum).TimeSP, Integer), _
-                CType(CommFilm(FNum).SensAvg, Integer))
+                CommFilm(FNum).SensAvg)
     End Sub
 
     Private Sub EditFilmName()
