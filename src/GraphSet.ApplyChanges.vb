@@ -11,12 +11,8 @@ Partial Friend Class GraphSet
     ''' </summary>
     Sub applyChanges()
 
-        ' These locals share their names with the xAxisTextInterval and xAxisScroll controls.
-        ' Inside this method the bare names mean the Single locals, so the controls can only be
-        ' reached as Me.xAxisTextInterval and Me.xAxisScroll. Dropping the Me. would read the
-        ' local instead of the control.
-        Dim xAxisTextInterval As Single
-        Dim xAxisScroll As Single
+        Dim textInterval As Single
+        Dim scrollStep As Single
 
 
         ' The shared time width is stored in seconds. For example, 2 minutes and 30 seconds gives
@@ -25,8 +21,8 @@ Partial Friend Class GraphSet
 
         ' NumericUpDown.Value is Decimal. It is narrowed to Single because the setting and the
         ' graph property take Single.
-        xAxisTextInterval = CSng(Me.xAxisTextInterval.Value)
-        My.Settings.xAxisTextMajorInterval = xAxisTextInterval
+        textInterval = CSng(Me.xAxisTextInterval.Value)
+        My.Settings.xAxisTextMajorInterval = textInterval
 
         ' Color.FromName gives a colour with all ARGB components zero for a name it does not
         ' recognise, so an unmatched item leaves that line and its label fully transparent. The
@@ -48,22 +44,22 @@ Partial Friend Class GraphSet
         ' Default scroll step used when no item is selected or the selected text matches none of
         ' the cases. The comparison is on the exact item text, so a list item worded differently
         ' also lands on 25.
-        xAxisScroll = 25
+        scrollStep = 25
         Select Case Me.xAxisScroll.SelectedItem
             Case "Step 5%"
-                xAxisScroll = 5
+                scrollStep = 5
             Case "Step 25%"
-                xAxisScroll = 25
+                scrollStep = 25
             Case "Step 50%"
-                xAxisScroll = 50
+                scrollStep = 50
             Case "Step 75%"
-                xAxisScroll = 75
+                scrollStep = 75
             Case "Step 100%"
-                xAxisScroll = 100
+                scrollStep = 100
         End Select
 
         ' The step is stored as a percentage, one of 5, 25, 50, 75 or 100.
-        My.Settings.xAxisScroll = xAxisScroll 'Then save it!
+        My.Settings.xAxisScroll = scrollStep 'Then save it!
 
         With frmMain.avgRateGraph
             'take the stored settings and write to the control legacy ITF 'graph properties
@@ -97,7 +93,7 @@ Partial Friend Class GraphSet
                 ' This uses My.Settings.GraphXRange where the other graphs use .xRange. Both hold
                 ' the same value, because .xRange was set from the setting just above.
                 .lines(Index).xMaxRange = .lines(Index).xMinRange + My.Settings.GraphXRange
-                .lines(Index).xScrollFactor = xAxisScroll
+                .lines(Index).xScrollFactor = scrollStep
             Next
 
             .xGridResolution = AvgRateXGrid.Value
@@ -122,8 +118,7 @@ Partial Friend Class GraphSet
             My.Settings.AvgThickGraphYGridEnable = .yGridEnable
 
 
-            ' xAxisTextInterval here is the Single local, not the NumericUpDown of the same name.
-            .xAxisTextMajorInterval = xAxisTextInterval
+            .xAxisTextMajorInterval = textInterval
 
             ' Line colours come from My.Settings, which were set from the combos above. This keeps
             ' the graph lines and the frmMain labels in the same colours.
@@ -160,7 +155,7 @@ Partial Friend Class GraphSet
                 .lines(Index).yMaxRange = CSng(SensorRateYMax.Value)
                 My.Settings.SensorRateGraphYMax = .lines(Index).yMaxRange
                 .lines(Index).xMaxRange = .lines(Index).xMinRange + .xRange
-                .lines(Index).xScrollFactor = xAxisScroll
+                .lines(Index).xScrollFactor = scrollStep
             Next
 
             .xGridResolution = CSng(SensorRateXGrid.Value)
@@ -185,7 +180,7 @@ Partial Friend Class GraphSet
             My.Settings.AvgThickGraphYGridEnable = .yGridEnable
 
 
-            .xAxisTextMajorInterval = xAxisTextInterval
+            .xAxisTextMajorInterval = textInterval
 
             .lines(0).color = My.Settings.Line1Color
             .lines(1).color = My.Settings.Line2Color
@@ -217,7 +212,7 @@ Partial Friend Class GraphSet
                 .lines(Index).yMaxRange = AvgThickYMax.Value
                 My.Settings.AvgThickGraphYMax = .lines(Index).yMaxRange
                 .lines(Index).xMaxRange = .lines(Index).xMinRange + .xRange
-                .lines(Index).xScrollFactor = xAxisScroll
+                .lines(Index).xScrollFactor = scrollStep
             Next
 
             .xGridResolution = AvgThickXGrid.Value
@@ -242,7 +237,7 @@ Partial Friend Class GraphSet
             My.Settings.AvgThickGraphYGridEnable = .yGridEnable
 
 
-            .xAxisTextMajorInterval = xAxisTextInterval
+            .xAxisTextMajorInterval = textInterval
 
             .lines(0).color = My.Settings.Line1Color
             .lines(1).color = My.Settings.Line2Color
@@ -274,7 +269,7 @@ Partial Friend Class GraphSet
                 .lines(Index).yMaxRange = SensorThickYMax.Value
                 My.Settings.SensorThickGraphYMax = .lines(Index).yMaxRange
                 .lines(Index).xMaxRange = .lines(Index).xMinRange + .xRange
-                .lines(Index).xScrollFactor = xAxisScroll
+                .lines(Index).xScrollFactor = scrollStep
             Next
 
             .xGridResolution = CSng(SensorThickXGrid.Value)
@@ -299,7 +294,7 @@ Partial Friend Class GraphSet
             My.Settings.SensorThickGraphYGridEnable = .yGridEnable
 
 
-            .xAxisTextMajorInterval = xAxisTextInterval
+            .xAxisTextMajorInterval = textInterval
 
             .lines(0).color = My.Settings.Line1Color
             .lines(1).color = My.Settings.Line2Color
@@ -332,7 +327,7 @@ Partial Friend Class GraphSet
                 .lines(Index).yMaxRange = CSng(FrequencyYMax.Value)
                 My.Settings.FrequencyGraphYMax = .lines(Index).yMaxRange
                 .lines(Index).xMaxRange = .lines(Index).xMinRange + .xRange
-                .lines(Index).xScrollFactor = xAxisScroll
+                .lines(Index).xScrollFactor = scrollStep
             Next
 
             .xGridResolution = FrequencyXGrid.Value
@@ -357,7 +352,7 @@ Partial Friend Class GraphSet
             My.Settings.FrequencyGraphYGridEnable = .yGridEnable
 
 
-            .xAxisTextMajorInterval = xAxisTextInterval
+            .xAxisTextMajorInterval = textInterval
 
             .lines(0).color = My.Settings.Line1Color
             .lines(1).color = My.Settings.Line2Color
